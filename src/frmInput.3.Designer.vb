@@ -1,0 +1,67 @@
+Partial Class frmInput
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblcomp1frac As System.Windows.Forms.Label
+    Friend WithEvents txtcomp1c As System.Windows.Forms.TextBox
+    Friend WithEvents lblcomp1c As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtcomp1a As System.Windows.Forms.TextBox
+    Friend WithEvents txtcomp1d As System.Windows.Forms.TextBox
+    Friend WithEvents lblcomp1d As System.Windows.Forms.Label
+    Friend WithEvents cmdcomp2 As System.Windows.Forms.Button
+    Friend WithEvents cmdcomp3 As System.Windows.Forms.Button
+    Friend WithEvents txtcomp2d As System.Windows.Forms.TextBox
+    Friend WithEvents lblcomp2d As System.Windows.Forms.Label
+    Friend WithEvents lblcomp2comp As System.Windows.Forms.Label
+    Friend WithEvents lblcomp2b As System.Windows.Forms.Label
+    Friend WithEvents txtcomp2b As System.Windows.Forms.TextBox
+    Friend WithEvents lblcomp2a As System.Windows.Forms.Label
+    Friend WithEvents lblcomp2frac As System.Windows.Forms.Label
+    Friend WithEvents txtcomp2c As System.Windows.Forms.TextBox
+    Friend WithEvents lblcomp2c As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtcomp2a As System.Windows.Forms.TextBox
+    Friend WithEvents frameGasCooler As System.Windows.Forms.GroupBox
+    Friend WithEvents optGCPress As System.Windows.Forms.RadioButton
+    Friend WithEvents ButGasCoolerSwitchToCond As System.Windows.Forms.Button
+    Friend WithEvents lblUnitGasCoolerT As System.Windows.Forms.Label
+    Friend WithEvents TxtExitTemperatureGasCooler As System.Windows.Forms.TextBox
+    Friend WithEvents LblExitTemp As System.Windows.Forms.Label
+    Friend WithEvents lblUnitGasCoolerP As System.Windows.Forms.Label
+    Friend WithEvents TxtImposePressureGasCooler As System.Windows.Forms.TextBox
+    Friend WithEvents frameUAAndPressureDrop As System.Windows.Forms.GroupBox
+    Friend WithEvents _optSimulate_2 As System.Windows.Forms.RadioButton
+    Friend WithEvents lbl_UAAndPressureDropCond As System.Windows.Forms.Label
+    Friend WithEvents frameEvap As System.Windows.Forms.GroupBox
+    Friend WithEvents optEvapOptYesNo_1 As System.Windows.Forms.RadioButton
+    Friend WithEvents optEvapOptYesNo_0 As System.Windows.Forms.RadioButton
+    Friend WithEvents lblUnitMiscEff As System.Windows.Forms.Label
+    Friend WithEvents txtMiscEff As System.Windows.Forms.TextBox
+    Friend WithEvents lblIntermediatePressureUnit As System.Windows.Forms.Label
+    Friend WithEvents TextIntermediatePressure As System.Windows.Forms.TextBox
+    Friend WithEvents lblIntermediatePressure As System.Windows.Forms.Label
+    Friend WithEvents opt3EconOptimize_0 As System.Windows.Forms.RadioButton
+    Friend WithEvents opt3EconOptimize_1 As System.Windows.Forms.RadioButton
+    Friend WithEvents CritTLBL As System.Windows.Forms.Label
+    Friend WithEvents CritPLBL As System.Windows.Forms.Label
+    Friend WithEvents REfNameLBL As System.Windows.Forms.Label
+    Friend WithEvents frameComp1 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdcomp1 As System.Windows.Forms.Button
+    Friend WithEvents txtIsEff2Stage1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblIsEff2Stage1 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents lblVolEff1 As System.Windows.Forms.Label
+    Friend WithEvents txtVolEff1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblIsEff1 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents txtElEff1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblElEff1 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents txtIsEff1 As System.Windows.Forms.TextBox
+    Friend WithEvents frameComp2 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblHighPressureComp2 As System.Windows.Forms.Label
+    Friend WithEvents lblVolEffHighPressure2 As System.Windows.Forms.Label
+    Friend WithEvents txtlVolEffHighPressure2 As System.Windows.Forms.TextBox
+    Friend WithEvents lblIsEffHighPressure2 As System.Windows.Forms.Label
+
+End Class
