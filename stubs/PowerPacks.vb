@@ -1,0 +1,138 @@
+' Stand-in for Microsoft.VisualBasic.PowerPacks (ShapeContainer, Shape, RectangleShape, LineShape,
+' Printing.PrintForm), which can't be had on this machine. Only the members the program's designers and
+' FormCompressorData use: shapes are drawn plainly by their container; PrintForm writes the form's image.
+Namespace Microsoft.VisualBasic.PowerPacks
+
+    Public MustInherit Class Shape
+        Public Property Name As String
+        Public Property Anchor As AnchorStyles = AnchorStyles.Top Or AnchorStyles.Left
+        Public Property BorderWidth As Integer = 1
+        Public Property BorderColor As Color = SystemColors.WindowText
+        Public Event MouseMove As MouseEventHandler
+        Friend MustOverride Sub Draw(g As Graphics)
+        Friend MustOverride Function Contains(p As Point) As Boolean
+        Friend Sub RaiseMouseMove(e As MouseEventArgs)
+            RaiseEvent MouseMove(Me, e)
+        End Sub
+    End Class
+
+    Public Class RectangleShape
+        Inherits Shape
+        Public Property Location As Point
+        Public Property Size As Size
+        Friend Overrides Sub Draw(g As Graphics)
+            Using p As New Pen(BorderColor, BorderWidth)
+                g.DrawRectangle(p, New Rectangle(Location, Size))
+            End Using
+        End Sub
+        Friend Overrides Function Contains(p As Point) As Boolean
+            Return New Rectangle(Location, Size).Contains(p)
+        End Function
+    End Class
+
+    Public Class LineShape
+        Inherits Shape
+        Public Property X1 As Integer
+        Public Property Y1 As Integer
+        Public Property X2 As Integer
+        Public Property Y2 As Integer
+        Friend Overrides Sub Draw(g As Graphics)
+            Using p As New Pen(BorderColor, BorderWidth)
+                g.DrawLine(p, X1, Y1, X2, Y2)
+            End Using
+        End Sub
+        Friend Overrides Function Contains(p As Point) As Boolean
+            Return Rectangle.FromLTRB(Math.Min(X1, X2) - 2, Math.Min(Y1, Y2) - 2, Math.Max(X1, X2) + 2, Math.Max(Y1, Y2) + 2).Contains(p)
+        End Function
+    End Class
+
+    ''' <summary>A transparent control that draws its shapes and passes the mouse on to them.</summary>
+    Public Class ShapeContainer
+        Inherits UserControl
+        Public ReadOnly Property Shapes As New ShapeCollection(Me)
+
+        Public Sub New()
+            Dock = DockStyle.Fill
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+            BackColor = Color.Transparent
+        End Sub
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            For Each s As Shape In Shapes
+                s.Draw(e.Graphics)
+            Next
+        End Sub
+
+        Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
+            MyBase.OnMouseMove(e)
+            For Each s As Shape In Shapes
+                If s.Contains(e.Location) Then s.RaiseMouseMove(e)
+            Next
+        End Sub
+
+        Public Class ShapeCollection
+            Inherits List(Of Shape)
+            Private ReadOnly owner As ShapeContainer
+            Friend Sub New(owner As ShapeContainer)
+                Me.owner = owner
+            End Sub
+            Public Overloads Sub AddRange(shapes As Shape())
+                MyBase.AddRange(shapes)
+                owner.Invalidate()
+            End Sub
+        End Class
+    End Class
+
+End Namespace
+
+Namespace Microsoft.VisualBasic.PowerPacks.Printing
+
+    ''' <summary>Prints a form's image: to PrintFileName (as a PNG picture) for PrintToFile, else to the printer.</summary>
+    Public Class PrintForm
+        Inherits System.ComponentModel.Component
+
+        Public Enum PrintOption
+            ClientAreaOnly = 1
+            FullWindow = 2
+            CompatibleModeClientAreaOnly = 3
+            CompatibleModeFullWindow = 4
+            Scrollable = 5
+        End Enum
+
+        Public Property DocumentName As String = "document"
+        Public Property Form As Form
+        Public Property PrintAction As System.Drawing.Printing.PrintAction = System.Drawing.Printing.PrintAction.PrintToPrinter
+        Public Property PrinterSettings As System.Drawing.Printing.PrinterSettings
+        Public Property PrintFileName As String
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(container As System.ComponentModel.IContainer)
+            container?.Add(Me)
+        End Sub
+
+        Public Sub Print(printForm As Form, printFlags As PrintOption)
+            Dim full = New Rectangle(Point.Empty, printForm.Size)
+            Dim border = (printForm.Width - printForm.ClientSize.Width) \ 2
+            Dim area = If(printFlags = PrintOption.FullWindow OrElse printFlags = PrintOption.CompatibleModeFullWindow, full,
+                          Rectangle.Intersect(full, New Rectangle(New Point(border, printForm.Height - printForm.ClientSize.Height - border), printForm.ClientSize)))
+            Using whole As New Bitmap(full.Width, full.Height)
+                printForm.DrawToBitmap(whole, full)
+                Dim image = whole.Clone(area, whole.PixelFormat)
+                If PrintAction = System.Drawing.Printing.PrintAction.PrintToFile AndAlso Not String.IsNullOrEmpty(PrintFileName) Then
+                    image.Save(PrintFileName, System.Drawing.Imaging.ImageFormat.Png)
+                    Return
+                End If
+                Using doc As New System.Drawing.Printing.PrintDocument()
+                    doc.DocumentName = DocumentName
+                    If PrinterSettings IsNot Nothing Then doc.PrinterSettings = PrinterSettings
+                    AddHandler doc.PrintPage, Sub(s, e) e.Graphics.DrawImage(image, e.MarginBounds.Location)
+                    doc.Print()
+                End Using
+            End Using
+        End Sub
+    End Class
+
+End Namespace
