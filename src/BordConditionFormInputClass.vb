@@ -1435,6 +1435,7 @@ Public Class BordConditionFormInputClass
         TmpRow("CondFricFacotrRef") = CondFricFacotrRef
         TmpRow("GasCoolerImposePressure") = GasCoolerImposePressure
         TmpRow("ImposedPressureGasCooler") = ImposedPressureGasCooler
+        TmpRow("ExitTemperatureGasCooler") = ExitTemperatureGasCooler
 
         TmpRow("EvapOptmizeChoice") = EvapOptmizeChoice
         TmpRow("EvapHeatExchangerType") = EvapHeatExchangerType
@@ -1698,6 +1699,7 @@ Public Class BordConditionFormInputClass
 
         GasCoolerImposePressure = CycleTypeBoundaryConditions.Tables("CycleType").Rows.Item(0)("GasCoolerImposePressure")
         ImposedPressureGasCooler = CycleTypeBoundaryConditions.Tables("CycleType").Rows.Item(0)("ImposedPressureGasCooler")
+        ExitTemperatureGasCooler = CycleTypeBoundaryConditions.Tables("CycleType").Rows.Item(0)("ExitTemperatureGasCooler")
         ' The same CDbl then CInt conversion as for the condenser choices. Any fractional stored
         ' value is rounded, with ties going to the even integer.
         EvapOptmizeChoice = CInt(CDbl(CycleTypeBoundaryConditions.Tables("CycleType").Rows.Item(0)("EvapOptmizeChoice")))

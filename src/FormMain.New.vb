@@ -428,7 +428,7 @@ Partial Public Class FormMain
 
             ElseIf TypeOf Child Is LineSizingResults Then
                 Dim Formdata As LineSizingResults = CType(Child, LineSizingResults)
-                LineSizing_But_Click(Nothing, Nothing)
+                Formdata.LoadIstance()
 
             End If
         Next

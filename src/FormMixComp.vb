@@ -136,8 +136,6 @@ Public Class FormMixComp
         If Not SumControlOk() Then Exit Sub
 
         Dim s() As String 'Used for internationalization
-        ' This is set before the save dialog, so it stays True even when no file is written.
-        PushOk = True
 
         If Not My.Computer.FileSystem.DirectoryExists(GlobalModule.UserApplicationFolder + "\UserDefinedMixture") Then
             My.Computer.FileSystem.CreateDirectory(GlobalModule.UserApplicationFolder + "\UserDefinedMixture")
@@ -149,7 +147,8 @@ Public Class FormMixComp
         SaveFileDialog1.Filter = "(*.mix)|*.mix"
         SaveFileDialog1.AddExtension = True
         SaveFileDialog1.OverwritePrompt = True
-        If SaveFileDialog1.ShowDialog() Then
+        If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
+            PushOk = True
             ' RefreshData must run first because it fills tc, pc, dc and wm, which are written out
             ' below.
             RefreshData()
@@ -180,6 +179,8 @@ Public Class FormMixComp
                 File.WriteAllLines(SaveFileDialog1.FileName, s)
             End If
             FlagStored = True
+        Else
+            Exit Sub 'cancelled: back to the composition, nothing stored
         End If
 ' The success path also arrives here with Err.Number 0, so the form closes after a normal save.
 ' Codes 5 and 75 return and leave the dialog open.

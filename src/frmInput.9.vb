@@ -422,7 +422,7 @@ Partial Public Class frmInput
         ' multiplied by 6.8947 (100 psi becomes 689.47 kPa).
         If IntegerInput(0) = 0 Then
             'IMPERIAL UNIT
-            Hidden(8) = ConvertUnit.kBtu_htokW(CoolCap)
+            If OptionCoolCap_INT = 2 Then Hidden(8) = CoolCap Else Hidden(8) = ConvertUnit.kBtu_htokW(CoolCap) 'the multiplier has no unit
             Hidden(9) = 0.0
 
             Hidden(10) = EvapSupValue / 1.8
