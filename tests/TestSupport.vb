@@ -7,13 +7,15 @@ Imports System.Reflection
 ''' a catcher that answers the program's message boxes and keeps their texts.
 ''' </summary>
 Friend Module TestSupport
-    Private Started As Boolean
+    ''' <summary>The opening window, shown once by Start as the program shows it first.</summary>
+    Friend Opening As FormOpening
 
-    ''' <summary>Runs SetGlobalConditions once, as FormOpening does at the program's start.</summary>
+    ''' <summary>Shows the opening window once, whose Load runs SetGlobalConditions as at the program's start.</summary>
     Friend Sub Start()
-        If Started Then Return
-        Started = True
-        SetGlobalConditions()
+        If Opening IsNot Nothing Then Return
+        Opening = New FormOpening
+        Opening.Show()
+        Application.DoEvents()
     End Sub
 
     ''' <summary>
