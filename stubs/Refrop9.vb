@@ -52,9 +52,11 @@ Namespace CYCLE_D_HX
                                ByRef tout As Double, ByRef hout As Double, ByRef vOut As Double, ByRef pout As Double, ByRef sout As Double, ByRef RefDataOut As Double,
                                ByRef File1 As String, ByRef File2 As String, ByRef File3 As String, ByRef File4 As String, ByRef File5 As String, ByRef RefState As String,
                                ByRef CompressorDescription As String, ByRef FluidName As String, ByRef ApplicationPath As String, ByRef UserPath As String, ByRef RunDate As String)
+            CycleEngine.Run(ReturnCode, IntegerInput, Hidden, SizeComposition, tout, hout, vOut, pout, sout, RefDataOut, {File1, File2, File3, File4, File5}, RefState, CompressorDescription, FluidName, ApplicationPath, UserPath, RunDate)
         End Sub
 
         Public Sub DETECTSUB(ByRef icontrol As Integer)
+            CycleEngine.RequestStop(icontrol)
         End Sub
 
     End Module
