@@ -75,4 +75,34 @@ Public Class FaultTests
         Assert.False(Mix.PushOk)
     End Sub
 
+    ''' <summary>In I-P units a run sends the capacity multiplier as typed, not converted from kBtu/h.</summary>
+    <Fact>
+    Public Sub InchPoundRunKeepsCapacityMultiplier()
+        Dim Main As FormMain = Nothing
+        WithMessages(Sub()
+                         Main = New FormMain
+                         Main.Show()
+                         Pump()
+                         Dim Input As frmInput = Main.MdiChildren.OfType(Of frmInput).First()
+                         Main.IPInchPoundToolStripMenuItem.PerformClick()
+                         Input.tabMain.SelectedTab = Input.TabPage3
+                         Input.ButSwitchEfficiencyMaps.PerformClick()
+                         Input.cboCompMaps.SelectedIndex = -1
+                         Input.cboCompMaps.SelectedIndex = 0
+                         Input.optCapacityMultiplier.Checked = True
+                         Input.txtCoolCap2.Text = "1.5"
+                         Main.Run_But.PerformClick()
+                         Dim Until As Date = Now.AddSeconds(60)
+                         Do
+                             Application.DoEvents()
+                         Loop Until (Main.Run_But.Enabled And Not Main.BackgroundWorker1.IsBusy) Or Now > Until
+                         Main.SIToolStripMenuItem.PerformClick()
+                     End Sub)
+        Main.Close()
+        ' Test.txt holds 11 strings, 30 integers, then Hidden(0) onward; Hidden(8) is the capacity.
+        Dim Lines = File.ReadAllLines(Path.Combine(UserApplicationFolder, "Test.txt"))
+        Assert.Equal(2, CInt(Lines(11 + 6)))
+        Assert.Equal(1.5, CDbl(Lines(41 + 8)))
+    End Sub
+
 End Class
