@@ -289,11 +289,11 @@ Public Class CycleOutFrm0
         BorderHeight = CInt((Me.Bounds.Width - Me.ClientRectangle.Width) / 2)
         Dim TitleBarHeight As Integer = Me.Bounds.Height - Me.ClientRectangle.Height - BorderHeight * 2
         ' The crop begins below the title bar, and the side borders are kept.
-        Dim rect As New Rectangle(Me.Bounds.Left, Me.Bounds.Top + TitleBarHeight, _
+        Dim rect As New Rectangle(0, TitleBarHeight, _
                                        Me.Bounds.Width, Me.Height - TitleBarHeight)
 
         Dim TitleBarFull As New Bitmap(Me.Bounds.Width, Me.Bounds.Height)
-        Me.DrawToBitmap(TitleBarFull, Me.Bounds)
+        Me.DrawToBitmap(TitleBarFull, New Rectangle(0, 0, Me.Bounds.Width, Me.Bounds.Height))
 
         bitmap = New Bitmap(rect.Width, rect.Height)
         Using g As Graphics = Graphics.FromImage(bitmap)

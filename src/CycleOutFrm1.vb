@@ -248,13 +248,13 @@ Public Class CycleOutFrm1
 
         ' Get the form bounds
         ' Add the height of the titlebar and borders to the form height
-        Dim formBounds As New Rectangle(Bounds.Left, Bounds.Top + HeightTB, Bounds.Width, Height - HeightTB)
+        Dim formBounds As New Rectangle(0, HeightTB, Bounds.Width, Height - HeightTB)
 
         Dim formGraphicsImage As Bitmap
         Dim formGraphics As Graphics
         Dim CopyForm As New Bitmap(Bounds.Width, Bounds.Height)
 
-        Me.DrawToBitmap(CopyForm, Bounds)
+        Me.DrawToBitmap(CopyForm, New Rectangle(0, 0, Bounds.Width, Bounds.Height))
         ' create a Bitmap to hold the image of the Graphics object
         formGraphicsImage = New Bitmap(formBounds.Width, formBounds.Height)
 

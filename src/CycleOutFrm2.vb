@@ -286,10 +286,10 @@ Public Class CycleOutFrm2
         ' difference minus both borders. For example, bounds of 665x534 and a client area of
         ' 649x495 give bw = 8 and th = 534 - 495 - 16 = 23.
         Dim th As Integer = Me.Bounds.Height - Me.ClientRectangle.Height - (bw * 2)
-        Dim formArea As New Rectangle(Me.Bounds.Left, Me.Bounds.Top + th, Me.Bounds.Width, Me.Height - th)
+        Dim formArea As New Rectangle(0, th, Me.Bounds.Width, Me.Height - th)
         ' Get an image of the entire form, so we can grab the desired area from it.
         Using wholeForm As New System.Drawing.Bitmap(Me.Bounds.Width, Me.Bounds.Height)
-            Me.DrawToBitmap(wholeForm, Me.Bounds)
+            Me.DrawToBitmap(wholeForm, New Rectangle(0, 0, Me.Bounds.Width, Me.Bounds.Height))
             ' Copy the image and return the result.
             FullBipmap = New System.Drawing.Bitmap(formArea.Width, formArea.Height)
             Using g As Graphics = Graphics.FromImage(FullBipmap)

@@ -256,10 +256,10 @@ Public Class CycleOutFrm3
         ' high, client 495 high and a side frame of 8 give 534 - 495 - 16 = 23.
         Dim HeightBorder As Integer = Bounds.Height - ClientRectangle.Height - WidthBorder * 2
 
-        Dim SourceRectangle As New Rectangle(Bounds.Left, Bounds.Top + HeightBorder, Bounds.Width, Height - HeightBorder)
+        Dim SourceRectangle As New Rectangle(0, HeightBorder, Bounds.Width, Height - HeightBorder)
 
         Dim SourceBitmap As Bitmap = New Bitmap(Bounds.Width, Bounds.Height)
-        DrawToBitmap(SourceBitmap, Bounds)
+        DrawToBitmap(SourceBitmap, New Rectangle(0, 0, Bounds.Width, Bounds.Height))
 
         Dim DestBitmap As Bitmap = New Bitmap(SourceRectangle.Width, SourceRectangle.Height)
         Dim g As Graphics = System.Drawing.Graphics.FromImage(DestBitmap)

@@ -79,10 +79,12 @@ Public Class FaultTests
     <Fact>
     Public Sub InchPoundRunKeepsCapacityMultiplier()
         Dim Main As FormMain = Nothing
+        Dim LastCase As String = Nothing
         WithMessages(Sub()
                          Main = New FormMain
                          Main.Show()
                          Pump()
+                         LastCase = File.ReadAllText(Path.Combine(UserApplicationFolder, "Last.xml"))
                          Dim Input As frmInput = Main.MdiChildren.OfType(Of frmInput).First()
                          Main.IPInchPoundToolStripMenuItem.PerformClick()
                          Input.tabMain.SelectedTab = Input.TabPage3
@@ -99,10 +101,39 @@ Public Class FaultTests
                          Main.SIToolStripMenuItem.PerformClick()
                      End Sub)
         Main.Close()
+        ' The run saved this case as Last.xml; the other tests start from the one shipped.
+        File.WriteAllText(Path.Combine(UserApplicationFolder, "Last.xml"), LastCase)
         ' Test.txt holds 11 strings, 30 integers, then Hidden(0) onward; Hidden(8) is the capacity.
         Dim Lines = File.ReadAllLines(Path.Combine(UserApplicationFolder, "Test.txt"))
         Assert.Equal(2, CInt(Lines(11 + 6)))
         Assert.Equal(1.5, CDbl(Lines(41 + 8)))
+    End Sub
+
+    ''' <summary>Copy on a schematic window moved inside the main window gives the whole window, not a clipped corner.</summary>
+    <Fact>
+    Public Sub MovedSchematicCopiesWholeWindow()
+        Dim Main As FormMain = Nothing
+        Dim Copied As Bitmap = Nothing
+        WithMessages(Sub()
+                         Main = New FormMain
+                         Main.Show()
+                         Pump()
+                         Dim Input As frmInput = Main.MdiChildren.OfType(Of frmInput).First()
+                         Input.optCycleType_0.Checked = True
+                         Main.Run_But.PerformClick()
+                         Dim Until As Date = Now.AddSeconds(60)
+                         Do
+                             Application.DoEvents()
+                         Loop Until (Main.Run_But.Enabled And Not Main.BackgroundWorker1.IsBusy) Or Now > Until
+                         Main.Schematic_But.PerformClick()
+                         Dim Schematic = Main.MdiChildren.OfType(Of CycleOutFrm0).Single()
+                         Schematic.Location = New Point(150, 100)
+                         Pump()
+                         ' Copy's clipboard image doesn't come back under Mono, so the shot it copies is taken directly.
+                         Copied = CType(GetType(CycleOutFrm0).GetMethod("GetBitmapScreenShot", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Schematic, Nothing), Bitmap)
+                     End Sub)
+        Main.Close()
+        Assert.Equal(255, CInt(Copied.GetPixel(Copied.Width - 1, Copied.Height - 1).A))
     End Sub
 
 End Class
