@@ -8,15 +8,16 @@ Public Class FaultTests
         Dim Loaded As New BordConditionFormInputClass
         Dim CaseFile As String = Path.Combine(Path.GetTempPath(), "GasCoolerCase.xml")
         WithMessages(Sub()
-                                     Main = New FormMain
-                                     Main.Show()
-                                     Pump()
-                                     Dim Input As frmInput = Main.MdiChildren.OfType(Of frmInput).First()
-                                     Input.BordConditionsLocalIstance.ExitTemperatureGasCooler = 40.5
-                                     Input.BordConditionsLocalIstance.SaveFile(CaseFile)
-                                     Loaded.LoadFile(CaseFile)
-                                 End Sub)
+                         Main = New FormMain
+                         Main.Show()
+                         Pump()
+                         Dim Input As frmInput = Main.MdiChildren.OfType(Of frmInput).First()
+                         Input.BordConditionsLocalIstance.ExitTemperatureGasCooler = 40.5
+                         Input.BordConditionsLocalIstance.SaveFile(CaseFile)
+                         Loaded.LoadFile(CaseFile)
+                     End Sub)
         Main.Close()
+        File.Delete(CaseFile)
         Assert.Equal(40.5, Loaded.ExitTemperatureGasCooler)
     End Sub
 
@@ -29,9 +30,6 @@ Public Class FaultTests
                          Main = New FormMain
                          Main.Show()
                          Pump()
-                         For Each Child As Form In Main.MdiChildren
-                             Child.Close()
-                         Next
                          File.WriteAllText(Path.Combine(UserApplicationFolder, "line_SIC.txt"), "lines in SI")
                          File.WriteAllText(Path.Combine(UserApplicationFolder, "line_ENG.txt"), "lines in I-P")
                          Main.SIToolStripMenuItem.PerformClick()
