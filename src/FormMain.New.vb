@@ -228,7 +228,7 @@ Partial Public Class FormMain
         Else
             ' A missing file does not end the method. The steps below still enable saving and
             ' refresh drops and units.
-            MsgBox("The file" & FileNameComplete & "does not exist")
+            MsgBox("The file " & FileNameComplete & " does not exist")
         End If
 
         'Do SetCorrect Control for File Opened

@@ -8,6 +8,11 @@ Public Class FormOpening
         If Not CallByInfo And Not ScrenShot Then
             Call SetGlobalConditions()
             Me.Ok_BUT.Text = "Continue"
+            ' When the startup preferences say not to display this window, Continue is taken at once.
+            If IO.File.Exists(UserApplicationFolder & "\StartupPreferences.xml") Then
+                BordConditionPreferences.ReadStartupPreferencesFile()
+                If Not BordConditionPreferences.DislayOpeningWindow Then Ok_BUT_Click(Nothing, Nothing)
+            End If
         ElseIf CallByInfo And Not ScrenShot Then
             Me.Ok_BUT.Text = "Ok"
             drawTheTextOnTheLeft()
