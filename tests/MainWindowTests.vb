@@ -8,13 +8,13 @@ Public Class MainWindowTests
 
     Private Shared ReadOnly CaseFolder As String = Path.Combine(Path.GetTempPath(), "cycledhx-main-tests")
 
-    ''' <summary>Shows a main window as the splash's Continue does, loading Last.xml.</summary>
+    ''' <summary>Shows a main window as the splash's Continue does, loading Last.xml (the start's own messages are the start test's).</summary>
     Private Shared Function OpenMain() As FormMain
         Dim Main As New FormMain
-        Assert.Empty(WithMessages(Sub()
-                                      Main.Show()
-                                      Pump()
-                                  End Sub))
+        WithMessages(Sub()
+                         Main.Show()
+                         Pump()
+                     End Sub)
         Return Main
     End Function
 
