@@ -846,7 +846,7 @@ Namespace CYCLE_D_HX
             sb.AppendLine("  Saturation (dew) temperature  " & FT(u, Pt(9).T))
             sb.AppendLine("  Pressure drop                 " & FP(u, Pt(8).p - Pt(9).p))
             sb.AppendLine("  Superheat                     " & FDT(u, hd(10)))
-            sb.AppendLine("  HX LMTD                       " & FDT(u, LmtdEvap))
+            sb.AppendLine("  LMTD                          " & FDT(u, LmtdEvap))
             sb.AppendLine("  UA                            " & FUA(u, Qevap * 1000 / LmtdEvap))
             sb.AppendLine()
             If TransMode >= 4 Then
@@ -860,7 +860,7 @@ Namespace CYCLE_D_HX
                 sb.AppendLine("  Saturation (dew) temperature  " & FT(u, Pt(4).T))
                 sb.AppendLine("  Pressure drop                 " & FP(u, Pt(4).p - Pt(5).p))
                 sb.AppendLine("  Subcooling                    " & FDT(u, hd(12)))
-                sb.AppendLine("  HX LMTD                       " & FDT(u, LmtdCond))
+                sb.AppendLine("  LMTD                          " & FDT(u, LmtdCond))
                 sb.AppendLine("  UA                            " & FUA(u, Qcond * 1000 / LmtdCond))
             End If
             sb.AppendLine()
