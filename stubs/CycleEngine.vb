@@ -522,7 +522,7 @@ Namespace CYCLE_D_HX
             Select Case CycleType
                 Case 0
                     Pt(8) = PH(p8, Pt(7).h)
-                    FlowsAndCompression(Pt(1), p2, Eff(5), ElLow)
+                    FlowsAndCompression(Pt(1), p2, If(ii(3) = 1, Eff(5), 1), ElLow)
                     mCond = mEvap
                     Shaft = mEvap * (Pt(2).h - Pt(1).h)
                 Case 1
