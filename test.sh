@@ -6,4 +6,4 @@ cd "$(dirname "$0")"
 dotnet build tests/CYCLEDHX.Tests.vbproj
 run_home=$(mktemp -d)
 HOME="$run_home" DOTNET_CLI_HOME="${DOTNET_CLI_HOME:-$HOME}" NUGET_PACKAGES="${NUGET_PACKAGES:-$HOME/.nuget/packages}" \
-  MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test --no-build tests/CYCLEDHX.Tests.vbproj "$@"
+  MONO_IOMAP=all timeout 1800 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test --no-build tests/CYCLEDHX.Tests.vbproj "$@"
