@@ -522,7 +522,7 @@ Namespace CYCLE_D_HX
             Select Case CycleType
                 Case 0
                     Pt(8) = PH(p8, Pt(7).h)
-                    FlowsAndCompression(Pt(1), p2, Eff(5), ElLow)
+                    FlowsAndCompression(Pt(1), p2, If(ii(3) = 1, Eff(5), 1), ElLow)
                     mCond = mEvap
                     Shaft = mEvap * (Pt(2).h - Pt(1).h)
                 Case 1
@@ -846,7 +846,7 @@ Namespace CYCLE_D_HX
             sb.AppendLine("  Saturation (dew) temperature  " & FT(u, Pt(9).T))
             sb.AppendLine("  Pressure drop                 " & FP(u, Pt(8).p - Pt(9).p))
             sb.AppendLine("  Superheat                     " & FDT(u, hd(10)))
-            sb.AppendLine("  HX LMTD                       " & FDT(u, LmtdEvap))
+            sb.AppendLine("  LMTD                          " & FDT(u, LmtdEvap))
             sb.AppendLine("  UA                            " & FUA(u, Qevap * 1000 / LmtdEvap))
             sb.AppendLine()
             If TransMode >= 4 Then
@@ -860,7 +860,7 @@ Namespace CYCLE_D_HX
                 sb.AppendLine("  Saturation (dew) temperature  " & FT(u, Pt(4).T))
                 sb.AppendLine("  Pressure drop                 " & FP(u, Pt(4).p - Pt(5).p))
                 sb.AppendLine("  Subcooling                    " & FDT(u, hd(12)))
-                sb.AppendLine("  HX LMTD                       " & FDT(u, LmtdCond))
+                sb.AppendLine("  LMTD                          " & FDT(u, LmtdCond))
                 sb.AppendLine("  UA                            " & FUA(u, Qcond * 1000 / LmtdCond))
             End If
             sb.AppendLine()
