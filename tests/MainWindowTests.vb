@@ -8,8 +8,13 @@ Public Class MainWindowTests
 
     Private Shared ReadOnly CaseFolder As String = Path.Combine(Path.GetTempPath(), "cycledhx-main-tests")
 
-    ''' <summary>Shows a main window as the splash's Continue does, loading Last.xml (the start's own messages are the start test's).</summary>
+    ''' <summary>
+    ''' Shows a main window as the splash's Continue does, loading Last.xml as shipped (a run rewrites
+    ''' it); the start's own messages are the start test's.
+    ''' </summary>
     Private Shared Function OpenMain() As FormMain
+        Start()
+        File.WriteAllText(Path.Combine(UserApplicationFolder, "Last.xml"), Global.CYCLE_D_HX.My.Resources.Resources.Last)
         Dim Main As New FormMain
         WithMessages(Sub()
                          Main.Show()
@@ -277,6 +282,8 @@ Public Class MainWindowTests
     Public Sub PreferencesFileRoundTrip()
         Start()
         Dim Saved = BordConditionPreferences
+        Dim FileName = Path.Combine(UserApplicationFolder, "StartupPreferences.xml")
+        Dim Before = If(File.Exists(FileName), File.ReadAllText(FileName), Nothing)
         Try
             BordConditionPreferences = New BordConditionClass With {.DislayOpeningWindow = False, .FileLoad = 1, .Unit = "I-P Inch-Pund", .InputTypeEvCondSat = 1, .RefState = 3}
             BordConditionPreferences.WriteStartupPreferencesFile()
@@ -289,7 +296,7 @@ Public Class MainWindowTests
             Assert.Equal("IIR", Read.RefStateString)
         Finally
             BordConditionPreferences = Saved
-            Saved.WriteStartupPreferencesFile()
+            If Before Is Nothing Then File.Delete(FileName) Else File.WriteAllText(FileName, Before)
         End Try
     End Sub
 
