@@ -154,7 +154,7 @@ Public Class FormMixComp
             ' below.
             RefreshData()
             'Refresh the real mixture file name
-            MixFileName = Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, Len(SaveFileDialog1.FileName) - InStrRev(SaveFileDialog1.FileName, "\"))
+            MixFileName = IO.Path.GetFileName(SaveFileDialog1.FileName)
             MixName = Microsoft.VisualBasic.Left(MixFileName, InStrRev(MixFileName, ".") - 1)
             FileOpen(1, SaveFileDialog1.FileName, OpenMode.Output)
             'Print the mixture commercial name

@@ -96,6 +96,137 @@ Public Class FluidTests
                       End Sub)
     End Sub
 
+    <Fact>
+    Public Sub PredefinedMixtureChosenForAnalysisShowsItsCompositionAndInfo()
+        Dim InfoRows As Integer
+        InNewAnalysis(Sub(Analysis)
+                          OnDialog(Of FormPredefined)(Sub(P)
+                                                          SelectRow(P.lstPredefined, "NameMixture", "R410A")
+                                                          OnDialog(Of FormMixInfo)(Sub(I)
+                                                                                       InfoRows = I.GridComposition.Rows.Count
+                                                                                       I.cmdOk.PerformClick()
+                                                                                   End Sub)
+                                                          P.cmdInfo.PerformClick()
+                                                          P.cmdOk.PerformClick()
+                                                      End Sub)
+                          Analysis.cmdPredefinedMixture.PerformClick()
+                          Dim Mixture = Analysis.MixtureFeatureLocalIstance.MixtureFeature
+                          Assert.Equal("R410A", Analysis.REfNameLBL.Text)
+                          Assert.Equal(2, InfoRows)
+                          Assert.Equal(0.5, Mixture.WmElements(0), 3)
+                          Assert.InRange(Mixture.tc, 340, 350)
+                          Assert.Equal(CStr(Math.Round(ConvertTc(Mixture.tc), 2)), Analysis.CritTLBL.Text)
+
+                          ' R410A boils near 800 kPa at 0 °C.
+                          Dim Props As New RefpropClass
+                          Props.CAllRefpropSetUp(1, Mixture)
+                          Assert.Equal(72.585, Props.wm, 1)
+                          Props.SatT(273.15, "Bub")
+                          Assert.InRange(Props.p, 760, 840)
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NewMixtureStoredIsListedAndLoadedByPredefined()
+        Dim Stored As String = Path.Combine(UserApplicationFolder, "UserDefinedMixture", "TestBlend.mix")
+        InNewAnalysis(Sub(Analysis)
+                          File.Delete(Stored)
+                          OnDefine({"R32.FLD", "R134A.FLD"}, Sub(M)
+                                                                 TypeCell(M.GridComposition, 1, 0, 0.3)
+                                                                 TypeCell(M.GridComposition, 1, 1, 0.7)
+                                                                 OnDialog(Of Form)(Sub(SaveForm) SaveAs(M.SaveFileDialog1, "TestBlend"))
+                                                                 M.cmdStore.PerformClick()
+                                                             End Sub)
+                          Analysis.cmdDefineNewMixture.PerformClick()
+                          Assert.Equal("TestBlend", Analysis.REfNameLBL.Text)
+                          Assert.True(File.Exists(Stored))
+
+                          OnDialog(Of FormPredefined)(Sub(P)
+                                                          SelectRow(P.lstPredefined, "NameMixture", "TestBlend")
+                                                          P.cmdOk.PerformClick()
+                                                      End Sub)
+                          Analysis.cmdPredefinedMixture.PerformClick()
+                          Dim Mixture = Analysis.MixtureFeatureLocalIstance.MixtureFeature
+                          Assert.Equal("TestBlend", Mixture.fluid)
+                          Assert.Equal(2, Mixture.nc)
+                          Assert.Equal("R134A.FLD", Mixture.comp(1))
+                          ' Mass 0.3/0.7 of R32 (52.024 g/mol) and R134a (102.03 g/mol).
+                          Assert.Equal(0.4567, Mixture.X(0), 3)
+                          Assert.Equal(0.3, Mixture.WmElements(0), 3)
+                      End Sub)
+    End Sub
+
+    ''' <summary>Names the file in an open Mono save dialog and presses its Save button.</summary>
+    Private Shared Sub SaveAs(ByVal Dialog As SaveFileDialog, ByVal Name As String)
+        Dim Fields = GetType(FileDialog)
+        CType(Fields.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog), ComboBox).Text = Name
+        CType(Fields.GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog), Button).PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub MixCompConvertsMoleFractionsToMassFractions()
+        Dim Mass0, Sum As Double
+        WithMessages(Sub()
+                         OnDefine({"R32.FLD", "R125.FLD"}, Sub(M)
+                                                                M.comboFraction.SelectedIndex = 1
+                                                                TypeCell(M.GridComposition, 2, 0, 0.697612)
+                                                                TypeCell(M.GridComposition, 2, 1, 0.302388)
+                                                                Mass0 = CDbl(M.GridComposition(1, 0).Value)
+                                                                Sum = CDbl(M.TextSum.Text)
+                                                                M.cmdOk.PerformClick()
+                                                            End Sub)
+                         Using Define As New formDefine
+                             Define.ShowDialog()
+                             Assert.Equal(0.697612, Define.MixtureFeature.X(0), 5)
+                         End Using
+                     End Sub)
+        ' R410A: these mole fractions are 50/50 by mass.
+        Assert.Equal(0.5, Mass0, 4)
+        Assert.Equal(1, Sum)
+    End Sub
+
+    <Fact>
+    Public Sub FluidFileHeaderIsParsedIntoFluidFeature()
+        InNewAnalysis(Sub(Analysis)
+                          Dim F = FormPure.SetFluidFeature("R134A.FLD")
+                          Assert.Equal({"R134a", "811-97-2", "1,1,1,2-tetrafluoroethane", "CF3CH2F"}, {F.fluid, F.cas, F.fullname, F.chemname})
+                          Assert.Equal({102.03, 247.076, 374.21, 4059.28, 5.017053, 0.32684}, {F.wm, F.tnbpt, F.tc, F.pc, F.dc, F.acf})
+                          Assert.Equal(1, F.nc)
+                          Assert.Equal(1, F.X(0))
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EveryListedFluidHasItsFile()
+        InNewAnalysis(Sub(Analysis)
+                          Using Pure As New FormPure
+                              Pure.Show()
+                              Dim Files = CType(Pure.lstPure.DataSource, DataView).Cast(Of DataRowView).Select(Function(r) CStr(r("NameFluidoFile"))).ToList()
+                              Assert.Equal(36, Files.Count)
+                              For Each FileName In Files
+                                  Assert.True(FormPure.SetFluidFeature(FileName).tc > 0, FileName)
+                              Next
+                          End Using
+                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CriticalDataShownInEachUnitSystem()
+        Dim Saved As String = BordConditions.Unit
+        InNewAnalysis(Sub(Analysis)
+                          For Each Expected In {"SI with K|374.21 K|4059.28 kPa|511.89 kg/m³", "SI with °C|101.06 °C|4059.28 kPa|511.89 kg/m³", "I-P Inch-Pund|213.91 °F|588.75 psi|31.96 lb/ft³"}
+                              Dim Parts = Expected.Split("|"c)
+                              BordConditions.Unit = Parts(0)
+                              Using Info As New FormPureInfo
+                                  Info.FluidFeature = FormPure.SetFluidFeature("R134A.FLD")
+                                  Info.Show()
+                                  Assert.Equal({Parts(1), Parts(2), Parts(3)}, {Info.lblCritTemp.Text, Info.lblCritPress.Text, Info.lblCritDens.Text})
+                              End Using
+                          Next
+                      End Sub)
+        BordConditions.Unit = Saved
+    End Sub
+
     ''' <summary>The critical temperature as frmInput shows it in the current units.</summary>
     Private Shared Function ConvertTc(ByVal Tk As Double) As Double
         Select Case BordConditions.Unit
