@@ -6,32 +6,46 @@ Imports System.Reflection
 ''' </summary>
 Public Class FluidTests
 
-    ''' <summary>Runs Act once on the first visible form of type T (a modal dialog opened after this call).</summary>
-    Private Shared Sub OnDialog(Of T As Form)(ByVal Act As Action(Of T))
+    ''' <summary>Dialog watchers still waiting; stopped when the test ends.</summary>
+    Private Shared ReadOnly Waiters As New List(Of Timer)
+
+    ''' <summary>Runs Act once on the first visible form of type T (named TypeName if given) that opens.</summary>
+    Private Shared Sub OnDialog(Of T As Form)(ByVal Act As Action(Of T), Optional ByVal TypeName As String = Nothing)
         Dim Waiter As New Timer With {.Interval = 100}
         AddHandler Waiter.Tick, Sub()
-                                    Dim F = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
+                                    Dim F = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible AndAlso (TypeName Is Nothing OrElse x.GetType().Name = TypeName))
                                     If F Is Nothing Then Return
                                     Waiter.Stop()
                                     Act(F)
                                 End Sub
+        Waiters.Add(Waiter)
         Waiter.Start()
+    End Sub
+
+    ''' <summary>Runs Act answering message boxes, then stops the watchers it left.</summary>
+    Private Shared Sub Run(ByVal Act As Action)
+        Try
+            WithMessages(Act)
+        Finally
+            Waiters.ForEach(Sub(W) W.Dispose())
+            Waiters.Clear()
+        End Try
     End Sub
 
     ''' <summary>File > New analysis in a main window shown as the program shows it; Act gets the analysis.</summary>
     Private Shared Sub InNewAnalysis(ByVal Act As Action(Of frmInput))
-        WithMessages(Sub()
-                         Dim Main As New FormMain
-                         Main.Show()
-                         Pump()
-                         Main.NewToolStripMenuItem.PerformClick()
-                         Pump()
-                         Try
-                             Act(Main.MdiChildren.OfType(Of frmInput).Single())
-                         Finally
-                             Main.Close()
-                         End Try
-                     End Sub)
+        Run(Sub()
+                Dim Main As New FormMain
+                Main.Show()
+                Pump()
+                Main.NewToolStripMenuItem.PerformClick()
+                Pump()
+                Try
+                    Act(Main.MdiChildren.OfType(Of frmInput).Single())
+                Finally
+                    Main.Close()
+                End Try
+            End Sub)
     End Sub
 
     ''' <summary>Selects the list row whose Column holds Value (lists are bound to a DataView).</summary>
@@ -134,7 +148,7 @@ Public Class FluidTests
                           OnDefine({"R32.FLD", "R134A.FLD"}, Sub(M)
                                                                  TypeCell(M.GridComposition, 1, 0, 0.3)
                                                                  TypeCell(M.GridComposition, 1, 1, 0.7)
-                                                                 OnDialog(Of Form)(Sub(SaveForm) SaveAs(M.SaveFileDialog1, "TestBlend"))
+                                                                 OnDialog(Of Form)(Sub(SaveForm) SaveAs(M.SaveFileDialog1, "TestBlend"), "DialogForm")
                                                                  M.cmdStore.PerformClick()
                                                              End Sub)
                           Analysis.cmdDefineNewMixture.PerformClick()
@@ -166,7 +180,7 @@ Public Class FluidTests
     <Fact>
     Public Sub MixCompConvertsMoleFractionsToMassFractions()
         Dim Mass0, Sum As Double
-        WithMessages(Sub()
+        Run(Sub()
                          OnDefine({"R32.FLD", "R125.FLD"}, Sub(M)
                                                                 M.comboFraction.SelectedIndex = 1
                                                                 TypeCell(M.GridComposition, 2, 0, 0.697612)
