@@ -181,19 +181,19 @@ Public Class FluidTests
     Public Sub MixCompConvertsMoleFractionsToMassFractions()
         Dim Mass0, Sum As Double
         Run(Sub()
-                         OnDefine({"R32.FLD", "R125.FLD"}, Sub(M)
-                                                                M.comboFraction.SelectedIndex = 1
-                                                                TypeCell(M.GridComposition, 2, 0, 0.697612)
-                                                                TypeCell(M.GridComposition, 2, 1, 0.302388)
-                                                                Mass0 = CDbl(M.GridComposition(1, 0).Value)
-                                                                Sum = CDbl(M.TextSum.Text)
-                                                                M.cmdOk.PerformClick()
-                                                            End Sub)
-                         Using Define As New formDefine
-                             Define.ShowDialog()
-                             Assert.Equal(0.697612, Define.MixtureFeature.X(0), 5)
-                         End Using
-                     End Sub)
+                OnDefine({"R32.FLD", "R125.FLD"}, Sub(M)
+                                                       M.comboFraction.SelectedIndex = 1
+                                                       TypeCell(M.GridComposition, 2, 0, 0.697612)
+                                                       TypeCell(M.GridComposition, 2, 1, 0.302388)
+                                                       Mass0 = CDbl(M.GridComposition(1, 0).Value)
+                                                       Sum = CDbl(M.TextSum.Text)
+                                                       M.cmdOk.PerformClick()
+                                                   End Sub)
+                Using Define As New formDefine
+                    Define.ShowDialog()
+                    Assert.Equal(0.697612, Define.MixtureFeature.X(0), 5)
+                End Using
+            End Sub)
         ' R410A: these mole fractions are 50/50 by mass.
         Assert.Equal(0.5, Mass0, 4)
         Assert.Equal(1, Sum)
@@ -228,17 +228,20 @@ Public Class FluidTests
     Public Sub CriticalDataShownInEachUnitSystem()
         Dim Saved As String = BordConditions.Unit
         InNewAnalysis(Sub(Analysis)
-                          For Each Expected In {"SI with K|374.21 K|4059.28 kPa|511.89 kg/m³", "SI with °C|101.06 °C|4059.28 kPa|511.89 kg/m³", "I-P Inch-Pund|213.91 °F|588.75 psi|31.96 lb/ft³"}
-                              Dim Parts = Expected.Split("|"c)
-                              BordConditions.Unit = Parts(0)
-                              Using Info As New FormPureInfo
-                                  Info.FluidFeature = FormPure.SetFluidFeature("R134A.FLD")
-                                  Info.Show()
-                                  Assert.Equal({Parts(1), Parts(2), Parts(3)}, {Info.lblCritTemp.Text, Info.lblCritPress.Text, Info.lblCritDens.Text})
-                              End Using
-                          Next
+                          Try
+                              For Each Expected In {"SI with K|374.21 K|4059.28 kPa|511.89 kg/m³", "SI with °C|101.06 °C|4059.28 kPa|511.89 kg/m³", "I-P Inch-Pund|213.91 °F|588.75 psi|31.96 lb/ft³"}
+                                  Dim Parts = Expected.Split("|"c)
+                                  BordConditions.Unit = Parts(0)
+                                  Using Info As New FormPureInfo
+                                      Info.FluidFeature = FormPure.SetFluidFeature("R134A.FLD")
+                                      Info.Show()
+                                      Assert.Equal({Parts(1), Parts(2), Parts(3)}, {Info.lblCritTemp.Text, Info.lblCritPress.Text, Info.lblCritDens.Text})
+                                  End Using
+                              Next
+                          Finally
+                              BordConditions.Unit = Saved
+                          End Try
                       End Sub)
-        BordConditions.Unit = Saved
     End Sub
 
     ''' <summary>The critical temperature as frmInput shows it in the current units.</summary>
