@@ -92,6 +92,8 @@ Partial Public Class frmInput
             TextElectricEfficiency.Hide()
 
             cboCompMaps.Show()
+            ' The shown map becomes the selected one (binding the list raised no change with an id).
+            cboCompMaps_SelectedIndexChanged(Nothing, Nothing)
             ButNewMap.Show()
             ButEditMap.Show()
             ButDelMap.Show()

@@ -72,6 +72,20 @@ Public Class RunTests
     End Sub
 
     <Fact>
+    Public Sub RunAfterSwitchingToMapsUsesTheShownMap()
+        Dim Input As frmInput = Nothing
+        Dim Main = OpenMain(Input)
+        Try
+            Input.tabMain.SelectedTab = Input.tabMain.TabPages.Cast(Of TabPage).First(Function(Page) Page.Contains(Input.ButSwitchEfficiencyMaps))
+            Input.ButSwitchEfficiencyMaps.PerformClick()
+            Assert.Empty(RunAndWait(Main))
+            Assert.Contains("Compressor:             map", SummaryText())
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub QuitOnTheWaitWindowShowsNoResults()
         Dim Input As frmInput = Nothing
         Dim Main = OpenMain(Input)
