@@ -148,9 +148,10 @@ Public Class Chart
 
     ''' <summary>
     ''' Saturated liquid (q = 0) and vapour (q = 1) from 10 K below the coldest cycle point (but not
-    ''' under 0.45 Tc) up to the critical temperature, where both sides end at the same state. Points
-    ''' spread closer towards Tc, where the dome bends most. States the property library can't solve are
-    ''' left out.
+    ''' under 0.45 Tc) up to the critical point, where both sides end. Points spread closer towards Tc,
+    ''' where the dome bends most. States the property library can't solve are left out; as it may not
+    ''' solve the saturated states at Tc itself, the critical point takes Tc and pc with the mean h and s
+    ''' of the two sides' states closest to it.
     ''' </summary>
     Private Sub PlotDome(ByVal XQuantity As String, ByVal YQuantity As String)
         Dim Refprop As New RefpropClass
@@ -168,39 +169,72 @@ Public Class Chart
         Next
         TMin = Math.Max(TMin, 0.45 * Refprop.tc)
 
-        For i As Integer = 0 To DomePoints
+        Dim Quantities() As String = {XQuantity, YQuantity}
+        Dim Nearest(1, 1) As Double
+        For i As Integer = 0 To DomePoints - 1
             Dim t As Double = Refprop.tc - (Refprop.tc - TMin) * (1 - i / DomePoints) ^ 2
             For Side As Integer = 0 To 1
                 Refprop.TQFLSH(t, Side)
                 If Refprop.ierr = 0 Then
-                    Chart1.Series(Side).Points.AddXY(SaturationValue(Refprop, XQuantity), SaturationValue(Refprop, YQuantity))
+                    For c As Integer = 0 To 1
+                        Nearest(Side, c) = InCurrentUnits(SaturationValue(Refprop, Quantities(c)), Quantities(c))
+                    Next
+                    Chart1.Series(Side).Points.AddXY(Nearest(Side, 0), Nearest(Side, 1))
                 End If
             Next
         Next
+        If Chart1.Series(0).Points.Count = 0 Or Chart1.Series(1).Points.Count = 0 Then Exit Sub
+
+        Dim Critical(1) As Double
+        For c As Integer = 0 To 1
+            If Quantities(c) = "Temperature" Then
+                Critical(c) = InCurrentUnits(Refprop.tc, "Temperature")
+            ElseIf Quantities(c) = "Pressure" Then
+                Critical(c) = InCurrentUnits(Refprop.pc, "Pressure")
+            Else
+                Critical(c) = (Nearest(0, c) + Nearest(1, c)) / 2
+            End If
+        Next
+        For Side As Integer = 0 To 1
+            Chart1.Series(Side).Points.AddXY(Critical(0), Critical(1))
+        Next
     End Sub
 
-    ''' <summary>A property of the state last flashed, in the current unit system.</summary>
+    ''' <summary>A property of the state last flashed, in K, kPa, kJ/kg or kJ/(kg K).</summary>
     Private Function SaturationValue(ByVal Refprop As RefpropClass, ByVal Quantity As String) As Double
         Select Case Quantity
             Case "Temperature"
-                If iunit = 1 Then Return TKtoTC(Refprop.t)
-                If iunit = 2 Then Return TKtoTE(Refprop.t)
                 Return Refprop.t
             Case "Pressure"
-                If iunit = 2 Then Return KPAtoPSI(Refprop.p)
                 Return Refprop.p
             Case "Enthalpy"
-                If iunit = 2 Then Return h_SI_to_h_E(Refprop.hMassBasis)
                 Return Refprop.hMassBasis
             Case Else
-                If iunit = 2 Then Return s_SI_to_s_E(Refprop.sMassBasis)
                 Return Refprop.sMassBasis
         End Select
     End Function
 
+    ''' <summary>Converts a value in K, kPa, kJ/kg or kJ/(kg K) to the current unit system.</summary>
+    Private Function InCurrentUnits(ByVal Value As Double, ByVal Quantity As String) As Double
+        If iunit = 1 And Quantity = "Temperature" Then Return TKtoTC(Value)
+        If iunit = 2 Then
+            Select Case Quantity
+                Case "Temperature"
+                    Return TKtoTE(Value)
+                Case "Pressure"
+                    Return KPAtoPSI(Value)
+                Case "Enthalpy"
+                    Return h_SI_to_h_E(Value)
+                Case "Entropy"
+                    Return s_SI_to_s_E(Value)
+            End Select
+        End If
+        Return Value
+    End Function
+
     ''' <summary>
     ''' A linear axis titled with the quantity and its current unit, spanning all plotted points with
-    ''' about eight round steps (1, 2 or 5 times a power of ten).
+    ''' a small margin and about eight round steps (1, 2 or 5 times a power of ten).
     ''' </summary>
     Private Function FitAxis(ByVal Quantity As String, ByVal Coordinate As Integer) As AxisPropertiesSTR
         Dim ValueMin As Double = Double.MaxValue
@@ -215,6 +249,10 @@ Public Class Chart
         If ValueMax <= ValueMin Then
             ValueMax = ValueMin + 1
         End If
+        ' A margin of 3 % of the span keeps the outermost points off the frame.
+        Dim Margin As Double = 0.03 * (ValueMax - ValueMin)
+        ValueMin -= Margin
+        ValueMax += Margin
 
         Dim Power As Double = 10 ^ Math.Floor(Math.Log10((ValueMax - ValueMin) / 8))
         Dim IncMax As Double = 10 * Power

@@ -1,7 +1,9 @@
 ' Stand-in for System.Windows.Forms.DataVisualization.Charting, whose Mono copy is hollow (it throws on
 ' every chart area and series). Only the members the program's Chart form and FrmPrint use; the drawing
 ' and the printing are handed on to ZedGraph (package ZedGraph 5.2.1).
+Imports System.Drawing.Imaging
 Imports System.Drawing.Printing
+Imports System.IO
 
 Namespace System.Windows.Forms.DataVisualization.Charting
 
@@ -49,9 +51,10 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Pane.IsFontsScaled = False
             Pane.Border.IsVisible = False
             Pane.Title.IsVisible = False
+            Pane.Margin.Right = 25
             Pane.Fill = New ZedGraph.Fill(BackColor)
             Pane.Chart.Fill = New ZedGraph.Fill(BackColor)
-            Pane.Legend.Position = ZedGraph.LegendPos.InsideTopLeft
+            Pane.Legend.Position = ZedGraph.LegendPos.Bottom
             If ChartAreas.Count > 0 Then
                 SetPaneAxis(Pane.XAxis, ChartAreas(0).AxisX)
                 SetPaneAxis(Pane.YAxis, ChartAreas(0).AxisY)
@@ -178,11 +181,17 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
         ''' <summary>
         ''' Prints the chart on one page, within the page margins; with showPrintDialog the user chooses
-        ''' the printer first and Cancel prints nothing.
+        ''' the printer first and Cancel prints nothing. With no printer installed (Mono then prints
+        ''' nothing, not even to a file) the page goes to a PNG picture in the Documents folder, named
+        ''' after the chart's window, and a message says where.
         ''' </summary>
         Public Sub Print(showPrintDialog As Boolean)
             Using Document As New PrintDocument
-                Document.DocumentName = owner.Name
+                If Not Document.PrinterSettings.IsValid Then
+                    PrintToPicture()
+                    Return
+                End If
+                Document.DocumentName = owner.FindForm().Text
                 AddHandler Document.PrintPage, Sub(sender As Object, e As PrintPageEventArgs)
                                                    owner.DrawChart(e.Graphics, e.MarginBounds)
                                                End Sub
@@ -195,6 +204,23 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 End If
                 Document.Print()
             End Using
+        End Sub
+
+        ''' <summary>A landscape letter page at 100 dots per inch with half-inch margins.</summary>
+        Private Sub PrintToPicture()
+            Dim Name As String = owner.FindForm().Text
+            For Each Bad As Char In Path.GetInvalidFileNameChars()
+                Name = Name.Replace(Bad, "_"c)
+            Next
+            Dim FileName As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), Name & ".png")
+            Using Page As New Bitmap(1100, 850)
+                Using g As Graphics = Graphics.FromImage(Page)
+                    g.Clear(Color.White)
+                    owner.DrawChart(g, New Rectangle(50, 50, 1000, 750))
+                End Using
+                Page.Save(FileName, ImageFormat.Png)
+            End Using
+            MsgBox("No printer is installed: the chart was printed to " & FileName)
         End Sub
     End Class
 
