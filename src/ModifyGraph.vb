@@ -279,7 +279,9 @@ Public Class ModifyGraph
 
     Private Sub SeriesList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeriesList.SelectedIndexChanged
         'Displays the actual configuration of the chart
-        LineSelectCmb.SelectedValue = ChartSeriesFeatureChangeable.Rows(SeriesList.SelectedIndex)("Width")
+        ' The line widths are Doubles; an Integer width matches none of them under Mono, which leaves
+        ' no selection and makes the owner-drawn combo throw.
+        LineSelectCmb.SelectedValue = CDbl(ChartSeriesFeatureChangeable.Rows(SeriesList.SelectedIndex)("Width"))
         MarkerSelectCmb.SelectedValue = ChartSeriesFeatureChangeable.Rows(SeriesList.SelectedIndex)("Marker")
         ColorSelectCmb.SelectedValue = ChartSeriesFeatureChangeable.Rows(SeriesList.SelectedIndex)("Color")
     End Sub
