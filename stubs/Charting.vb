@@ -76,13 +76,21 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         End Sub
 
         Private Shared Sub SetPaneAxis(PaneAxis As ZedGraph.Axis, ChartAxis As Axis)
+            ' The type first: changing it gives the axis a new scale.
+            PaneAxis.Type = If(ChartAxis.IsLogarithmic, ZedGraph.AxisType.Log, ZedGraph.AxisType.Linear)
             PaneAxis.Title.Text = ChartAxis.Title
             SetPaneFont(PaneAxis.Title.FontSpec, ChartAxis.TitleFont)
             SetPaneFont(PaneAxis.Scale.FontSpec, ChartAxis.LabelStyle.Font)
-            PaneAxis.Type = If(ChartAxis.IsLogarithmic, ZedGraph.AxisType.Log, ZedGraph.AxisType.Linear)
-            ' NaN and 0 leave the scale to ZedGraph, as the real chart does.
-            If Not Double.IsNaN(ChartAxis.Minimum) Then PaneAxis.Scale.Min = ChartAxis.Minimum
-            If Not Double.IsNaN(ChartAxis.Maximum) Then PaneAxis.Scale.Max = ChartAxis.Maximum
+            ' NaN and 0 leave the scale to ZedGraph, as the real chart does. A given limit is kept
+            ' as it is (ZedGraph's grace would widen a log scale by a decade).
+            If Not Double.IsNaN(ChartAxis.Minimum) Then
+                PaneAxis.Scale.Min = ChartAxis.Minimum
+                PaneAxis.Scale.MinGrace = 0
+            End If
+            If Not Double.IsNaN(ChartAxis.Maximum) Then
+                PaneAxis.Scale.Max = ChartAxis.Maximum
+                PaneAxis.Scale.MaxGrace = 0
+            End If
             If ChartAxis.Interval > 0 And Not ChartAxis.IsLogarithmic Then PaneAxis.Scale.MajorStep = ChartAxis.Interval
             PaneAxis.MajorGrid.IsVisible = ChartAxis.MajorGrid.Enabled
             PaneAxis.MajorGrid.Color = Color.LightGray

@@ -19,6 +19,7 @@ Public Class ChartTests
                          Loop Until (Main.Run_But.Enabled And Not Main.BackgroundWorker1.IsBusy) Or Now > Until
                          Pump()
                      End Sub)
+        Assert.NotNull(Main.MdiChildren.OfType(Of frmInput).First().CyclePointOutputDS)
         Return Main
     End Function
 
