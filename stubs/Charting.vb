@@ -72,6 +72,11 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Curve.Symbol.Fill = New ZedGraph.Fill(S.Color)
             Next
             Pane.AxisChange(g)
+            ' ZedGraph rounds a log scale out to whole decades: the limits given are set again.
+            If ChartAreas.Count > 0 Then
+                SetPaneLimits(Pane.XAxis, ChartAreas(0).AxisX)
+                SetPaneLimits(Pane.YAxis, ChartAreas(0).AxisY)
+            End If
             Pane.Draw(g)
         End Sub
 
@@ -81,21 +86,18 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             PaneAxis.Title.Text = ChartAxis.Title
             SetPaneFont(PaneAxis.Title.FontSpec, ChartAxis.TitleFont)
             SetPaneFont(PaneAxis.Scale.FontSpec, ChartAxis.LabelStyle.Font)
-            ' NaN and 0 leave the scale to ZedGraph, as the real chart does. A given limit is kept
-            ' as it is (ZedGraph's grace would widen a log scale by a decade).
-            If Not Double.IsNaN(ChartAxis.Minimum) Then
-                PaneAxis.Scale.Min = ChartAxis.Minimum
-                PaneAxis.Scale.MinGrace = 0
-            End If
-            If Not Double.IsNaN(ChartAxis.Maximum) Then
-                PaneAxis.Scale.Max = ChartAxis.Maximum
-                PaneAxis.Scale.MaxGrace = 0
-            End If
+            SetPaneLimits(PaneAxis, ChartAxis)
             If ChartAxis.Interval > 0 And Not ChartAxis.IsLogarithmic Then PaneAxis.Scale.MajorStep = ChartAxis.Interval
             PaneAxis.MajorGrid.IsVisible = ChartAxis.MajorGrid.Enabled
             PaneAxis.MajorGrid.Color = Color.LightGray
             PaneAxis.MajorGrid.DashOff = 0
             If ChartAxis.LabelStyle.Format <> "" Then PaneAxis.Scale.Format = ChartAxis.LabelStyle.Format
+        End Sub
+
+        ''' <summary>NaN leaves a limit to ZedGraph, as the real chart does.</summary>
+        Private Shared Sub SetPaneLimits(PaneAxis As ZedGraph.Axis, ChartAxis As Axis)
+            If Not Double.IsNaN(ChartAxis.Minimum) Then PaneAxis.Scale.Min = ChartAxis.Minimum
+            If Not Double.IsNaN(ChartAxis.Maximum) Then PaneAxis.Scale.Max = ChartAxis.Maximum
         End Sub
 
         Private Shared Sub SetPaneFont(Spec As ZedGraph.FontSpec, Font As Font)
