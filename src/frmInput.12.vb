@@ -373,8 +373,8 @@ Partial Public Class frmInput
                 End Select
             Else
                 ' The handler is called explicitly so the map selection is applied even if
-                ' SelectedValue did not change.
-                Me.cboCompMaps.SelectedValue = .CompressorMapSelectedValue
+                ' SelectedValue did not change. The list's ids are Int64, so the value is too.
+                Me.cboCompMaps.SelectedValue = CLng(.CompressorMapSelectedValue)
                 cboCompMaps_SelectedIndexChanged(Nothing, Nothing)
             End If
 

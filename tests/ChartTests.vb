@@ -7,6 +7,8 @@ Public Class ChartTests
     ''' <summary>Shows a main window, which opens the last analysis, and runs it as Run > Start does.</summary>
     Private Shared Function RunMain() As FormMain
         Dim Main As FormMain = Nothing
+        Start()
+        File.WriteAllText(Path.Combine(UserApplicationFolder, "Last.xml"), Global.CYCLE_D_HX.My.Resources.Resources.Last)
         WithMessages(Sub()
                          Main = New FormMain
                          Main.Show()

@@ -32,7 +32,7 @@ Public Class MainWindowTests
         Dim Seen As Boolean
         Using Answerer As New Timer With {.Interval = 50}
             AddHandler Answerer.Tick, Sub()
-                                          Dim Dialog = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
+                                          Dim Dialog = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible AndAlso f.Modal)
                                           If Dialog IsNot Nothing AndAlso Not Seen Then
                                               Seen = True
                                               Handler(Dialog)

@@ -10,6 +10,8 @@ Public Class RunTests
     ''' <summary>Shows a main window, which opens the last analysis, and sets single-stage HTF temperatures.</summary>
     Private Shared Function OpenMain(ByRef Input As frmInput) As FormMain
         Dim Main As FormMain = Nothing
+        Start()
+        File.WriteAllText(Path.Combine(UserApplicationFolder, "Last.xml"), Global.CYCLE_D_HX.My.Resources.Resources.Last)
         WithMessages(Sub()
                          Main = New FormMain
                          Main.Show()
@@ -78,6 +80,12 @@ Public Class RunTests
         Try
             Input.tabMain.SelectedTab = Input.tabMain.TabPages.Cast(Of TabPage).First(Function(Page) Page.Contains(Input.ButSwitchEfficiencyMaps))
             Input.ButSwitchEfficiencyMaps.PerformClick()
+            Assert.Empty(RunAndWait(Main))
+            Assert.Contains("Compressor:             map", SummaryText())
+            ' The run saved Last.xml with the map: reopened, it runs with the same map.
+            Main.Close()
+            Main = New FormMain
+            WithMessages(Sub() Main.Show())
             Assert.Empty(RunAndWait(Main))
             Assert.Contains("Compressor:             map", SummaryText())
         Finally
