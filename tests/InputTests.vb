@@ -1,0 +1,167 @@
+Imports System.Reflection
+
+''' <summary>
+''' Job 4 and the Run checks of job 6: the analysis window (frmInput) as FormMain opens it, its boxes
+''' checked and converted on Leave, its tab hold, the motor waste-heat frame and the fluid check.
+''' </summary>
+Public Class InputTests
+
+    ''' <summary>The main window with Last.xml open (propane), or a new empty analysis after File > New.</summary>
+    Private Function OpenAnalysis(ByRef Main As FormMain, ByVal NewAnalysis As Boolean) As frmInput
+        Dim Opened As New FormMain
+        WithMessages(Sub()
+                         Opened.Show()
+                         Pump()
+                         If NewAnalysis Then Opened.NewToolStripMenuItem.PerformClick()
+                         Pump()
+                     End Sub)
+        Main = Opened
+        Dim Input = Main.MdiChildren.OfType(Of frmInput).Single()
+        Input.tabMain.SelectedIndex = 2
+        Pump()
+        Return Input
+    End Function
+
+    ''' <summary>Types Text into Box and leaves it for the tab strip, as a user tabbing away does.</summary>
+    Private Function Enter(ByVal Input As frmInput, ByVal Box As TextBox, ByVal Text As String) As List(Of String)
+        Return WithMessages(Sub()
+                                Box.Focus()
+                                Box.Text = Text
+                                Input.tabMain.Focus()
+                                Pump()
+                            End Sub)
+    End Function
+
+    Private Sub CloseMain(ByVal Main As FormMain)
+        WithMessages(Sub() Main.Close())
+    End Sub
+
+    <Fact>
+    Public Sub ValuesAreReformattedAndKeptInSIAcrossUnitSystems()
+        Dim Main As FormMain = Nothing
+        Dim Input = OpenAnalysis(Main, False)
+        Input._optSimulate_1Check.Checked = True
+        Main.IPInchPoundToolStripMenuItem.PerformClick()
+
+        Assert.Empty(Enter(Input, Input.txtEvapHTFinRef, "68"))
+        Assert.Equal("68.00", Input.txtEvapHTFinRef.Text)
+        Enter(Input, Input.txtEvapSupRef, "9")
+        Enter(Input, Input.txtEvapDiaRef, "0.5")
+        Enter(Input, Input.txtTubeLengthEvapRef, "10")
+        Enter(Input, Input.txtCoolCap, "34.121")
+        Enter(Input, Input.TextIsentropicEfficiency, ".7")
+
+        Main.SIKelvinToolStripMenuItem.PerformClick()
+        Assert.Equal("293.15", Input.txtEvapHTFinRef.Text)
+        Assert.Equal("5.00", Input.txtEvapSupRef.Text)
+        Assert.Equal("0.01270", Input.txtEvapDiaRef.Text)
+        Assert.Equal("3.04800", Input.txtTubeLengthEvapRef.Text)
+        Assert.Equal("10.00", Input.txtCoolCap.Text)
+        Assert.Equal("0.70", Input.TextIsentropicEfficiency.Text)
+
+        ' A temperature in °C reaches the SI row as K; a drop in pressure mode is stored as kPa.
+        Main.SIToolStripMenuItem.PerformClick()
+        Enter(Input, Input.txtEVAPHTFoutRef, "5")
+        WithMessages(Sub() Main.PressureToolStripMenuItem.PerformClick())
+        Enter(Input, Input.txtEvapDPRef, "20")
+        Main.SIKelvinToolStripMenuItem.PerformClick()
+        Assert.Equal("278.15", Input.txtEVAPHTFoutRef.Text)
+        Main.IPInchPoundToolStripMenuItem.PerformClick()
+        Assert.Equal("2.90", Input.txtEvapDPRef.Text)
+
+        WithMessages(Sub() Main.TemperatureToolStripMenuItem.PerformClick())
+        Main.SIToolStripMenuItem.PerformClick()
+        CloseMain(Main)
+    End Sub
+
+    <Fact>
+    Public Sub OutOfRangeValuesAreRefusedOnTheirTab()
+        Dim Main As FormMain = Nothing
+        Dim Input = OpenAnalysis(Main, False)
+
+        Input.FlagContolsOk = True
+        Assert.Equal({"The evaporator superheat cannot be negative."}, Enter(Input, Input.txtEvapSupRef, "-1"))
+        Assert.False(Input.FlagContolsOk)
+        Assert.Same(Input.txtEvapSupRef, Input.ActiveControl)
+        Assert.Empty(Enter(Input, Input.txtEvapSupRef, "3"))
+        Assert.Equal({"The volumetric efficiency must be greater than 0 and not greater than 1."}, Enter(Input, Input.TextVolumetricEfficiency, "1.2"))
+        Enter(Input, Input.TextVolumetricEfficiency, "1")
+        Assert.Equal({"The evaporator HTF inlet temperature must be greater than -273.15 °C"}, Enter(Input, Input.txtEvapHTFinRef, "-300"))
+
+        ' Run checks the boxes again through VerifyInput and does not start.
+        Dim Texts = WithMessages(Sub() Main.Run_But.PerformClick())
+        Assert.Equal({"The evaporator HTF inlet temperature must be greater than -273.15 °C"}, Texts)
+        Assert.True(Main.Run_But.Enabled)
+        Enter(Input, Input.txtEvapHTFinRef, "20")
+        CloseMain(Main)
+    End Sub
+
+    <Fact>
+    Public Sub NonNumericAndEmptyEntriesAreRefused()
+        Dim Main As FormMain = Nothing
+        Dim Input = OpenAnalysis(Main, False)
+
+        For Each Entry In {"abc", ""}
+            Input.FlagContolsOk = True
+            Assert.Equal({"Please insert a numerical value"}, Enter(Input, Input.TxtIndoorFan, Entry))
+            Assert.False(Input.FlagContolsOk)
+        Next
+        Enter(Input, Input.TxtIndoorFan, "0")
+        CloseMain(Main)
+    End Sub
+
+    <Fact>
+    Public Sub TabChangeIsCancelledWhileFlagLetTabPageChangeIsFalse()
+        Dim Main As FormMain = Nothing
+        Dim Input = OpenAnalysis(Main, False)
+        ' txtMiscEff_Leave clears the flag with its message, but Mono's SelectedIndex focuses the tab
+        ' strip before Selecting, and that second Leave of the box sets the flag again; so it is set
+        ' here directly.
+        Dim Flag = GetType(frmInput).GetField("FlagLetTabPageChange", BindingFlags.NonPublic Or BindingFlags.Instance)
+
+        Flag.SetValue(Input, False)
+        Input.tabMain.SelectedIndex = 1
+        Assert.Equal(2, Input.tabMain.SelectedIndex)
+        Flag.SetValue(Input, True)
+        Input.tabMain.SelectedIndex = 1
+        Assert.Equal(1, Input.tabMain.SelectedIndex)
+        CloseMain(Main)
+    End Sub
+
+    <Fact>
+    Public Sub MotorWasteHeatFrameSitsUnderAuxiliaryPowerInBothCompressorModes()
+        Dim Main As FormMain = Nothing
+        Dim Input = OpenAnalysis(Main, True)
+
+        For Each Mode In {"efficiencies", "maps"}
+            Assert.True(Input.FrameElecMotorComp1.Visible, Mode)
+            Assert.Equal(Input.frmAuxiliaryPower.Left, Input.FrameElecMotorComp1.Left)
+            Assert.Equal(Input.frmAuxiliaryPower.Bottom + 4, Input.FrameElecMotorComp1.Top)
+            Input.ButSwitchEfficiencyMaps.PerformClick()
+        Next
+        CloseMain(Main)
+    End Sub
+
+    <Fact>
+    Public Sub RunAsksForAFluidUntilOneIsChosen()
+        Dim Main As FormMain = Nothing
+        Dim Input = OpenAnalysis(Main, True)
+
+        Dim Texts = WithMessages(Sub() Main.Run_But.PerformClick())
+        Assert.Equal({"You must select a refrigerant."}, Texts)
+        Assert.Equal(0, Input.tabMain.SelectedIndex)
+        Assert.False(Input.FlagContolsOk)
+        CloseMain(Main)
+
+        ' Last.xml holds propane and valid inputs: the fluid is set up and every check passes.
+        Input = OpenAnalysis(Main, False)
+        Texts = WithMessages(Sub()
+                                 Input.ControlAndSetUpFluid()
+                                 Input.VerifyInput()
+                             End Sub)
+        Assert.Empty(Texts)
+        Assert.True(Input.FlagContolsOk)
+        CloseMain(Main)
+    End Sub
+
+End Class
