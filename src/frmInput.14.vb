@@ -40,7 +40,8 @@ Partial Public Class frmInput
 
     ''' <summary>
     ''' Puts the motor waste-heat frame under the auxiliary-power frame, wherever the cycle or
-    ''' compressor mode has just left that one, and shows it.
+    ''' compressor mode has just left that one (4 px apart, as the designer places them), and shows
+    ''' it.
     ''' </summary>
     Private Sub SetElectricWasteFrame()
         FrameElecMotorComp1.Location = New Point(frmAuxiliaryPower.Left, frmAuxiliaryPower.Bottom + 4)
