@@ -208,7 +208,7 @@ Public Class CycleOutFrm0
             SaveFileDialog1.ShowDialog()
 
             If FlagSaveOk = True Then
-                bitMap.Save(SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Png)
+                bitMap.Save(SaveFileDialog1.FileName.Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
             End If
             ' The folder is remembered so the next save dialog can open there. If it no longer
             ' exists, the dialog falls back to the user documents folder.

@@ -182,7 +182,7 @@ Public Class CycleOutFrm1
             SaveFileDialog1.ShowDialog()
 
             If FlagFileDialog Then
-                b.Save(SaveFileDialog1.FileName, ImageFormat.Png)
+                b.Save(SaveFileDialog1.FileName.Replace("\"c, IO.Path.DirectorySeparatorChar), ImageFormat.Png)
             End If
             PathImageFile = Directory.GetCurrentDirectory
         End If

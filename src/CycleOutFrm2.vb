@@ -201,7 +201,7 @@ Public Class CycleOutFrm2
             ' Only the FileOk handler sets this, so a cancelled dialog leaves it False and nothing
             ' is written.
             If FlagFileDialog Then
-                FullBipmap.Save(SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Png)
+                FullBipmap.Save(SaveFileDialog1.FileName.Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
             End If
             ' Reads the process current directory after the dialog closes; it becomes the next
             ' starting folder if it still exists.

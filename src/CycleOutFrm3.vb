@@ -183,7 +183,7 @@ Public Class CycleOutFrm3
             ' written.
             If FlagFileDialog Then
                 'Save as png for copying the file in a document (the vector file can be easliy blurry
-                bmp.Save(SaveFileDialog1.FileName, Imaging.ImageFormat.Png)
+                bmp.Save(SaveFileDialog1.FileName.Replace("\"c, IO.Path.DirectorySeparatorChar), Imaging.ImageFormat.Png)
             End If
             ' The process current directory becomes the next starting folder. The documents folder
             ' is used when that folder no longer exists.

@@ -122,7 +122,7 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
                 printForm.DrawToBitmap(whole, full)
                 Dim image = whole.Clone(area, whole.PixelFormat)
                 If PrintAction = System.Drawing.Printing.PrintAction.PrintToFile AndAlso Not String.IsNullOrEmpty(PrintFileName) Then
-                    image.Save(PrintFileName, System.Drawing.Imaging.ImageFormat.Png)
+                    image.Save(PrintFileName.Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
                     Return
                 End If
                 Using doc As New System.Drawing.Printing.PrintDocument()
