@@ -6,21 +6,8 @@ Public Class ChartTests
 
     ''' <summary>Shows a main window, which opens the last analysis, and runs it as Run > Start does.</summary>
     Private Shared Function RunMain() As FormMain
-        Dim Main As FormMain = Nothing
-        Start()
-        File.WriteAllText(Path.Combine(UserApplicationFolder, "Last.xml"), Global.CYCLE_D_HX.My.Resources.Resources.Last)
-        WithMessages(Sub()
-                         Main = New FormMain
-                         Main.Show()
-                         Pump()
-                         Main.Run_But.PerformClick()
-                         Dim Until As Date = Now.AddSeconds(60)
-                         Do
-                             Application.DoEvents()
-                             Threading.Thread.Sleep(20)
-                         Loop Until (Main.Run_But.Enabled And Not Main.BackgroundWorker1.IsBusy) Or Now > Until
-                         Pump()
-                     End Sub)
+        Dim Main As FormMain = OpenMain()
+        RunAndWait(Main)
         Assert.NotNull(Main.MdiChildren.OfType(Of frmInput).First().CyclePointOutputDS)
         Return Main
     End Function

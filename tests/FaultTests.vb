@@ -8,9 +8,7 @@ Public Class FaultTests
         Dim Loaded As New BordConditionFormInputClass
         Dim CaseFile As String = Path.Combine(Path.GetTempPath(), "GasCoolerCase.xml")
         WithMessages(Sub()
-                         Main = New FormMain
-                         Main.Show()
-                         Pump()
+                         Main = OpenMain()
                          Dim Input As frmInput = Main.MdiChildren.OfType(Of frmInput).First()
                          Input.BordConditionsLocalIstance.ExitTemperatureGasCooler = 40.5
                          Input.BordConditionsLocalIstance.SaveFile(CaseFile)
@@ -27,9 +25,7 @@ Public Class FaultTests
         Dim Main As FormMain = Nothing
         Dim Shown As String = Nothing
         WithMessages(Sub()
-                         Main = New FormMain
-                         Main.Show()
-                         Pump()
+                         Main = OpenMain()
                          File.WriteAllText(Path.Combine(UserApplicationFolder, "line_SIC.txt"), "lines in SI")
                          File.WriteAllText(Path.Combine(UserApplicationFolder, "line_ENG.txt"), "lines in I-P")
                          Main.SIToolStripMenuItem.PerformClick()
@@ -79,9 +75,7 @@ Public Class FaultTests
         Dim Main As FormMain = Nothing
         Dim LastCase As String = Nothing
         WithMessages(Sub()
-                         Main = New FormMain
-                         Main.Show()
-                         Pump()
+                         Main = OpenMain()
                          LastCase = File.ReadAllText(Path.Combine(UserApplicationFolder, "Last.xml"))
                          Dim Input As frmInput = Main.MdiChildren.OfType(Of frmInput).First()
                          Main.IPInchPoundToolStripMenuItem.PerformClick()
@@ -91,11 +85,7 @@ Public Class FaultTests
                          Input.cboCompMaps.SelectedIndex = 0
                          Input.optCapacityMultiplier.Checked = True
                          Input.txtCoolCap2.Text = "1.5"
-                         Main.Run_But.PerformClick()
-                         Dim Until As Date = Now.AddSeconds(60)
-                         Do
-                             Application.DoEvents()
-                         Loop Until (Main.Run_But.Enabled And Not Main.BackgroundWorker1.IsBusy) Or Now > Until
+                         RunAndWait(Main)
                          Main.SIToolStripMenuItem.PerformClick()
                      End Sub)
         Main.Close()
@@ -113,16 +103,10 @@ Public Class FaultTests
         Dim Main As FormMain = Nothing
         Dim Copied As Bitmap = Nothing
         WithMessages(Sub()
-                         Main = New FormMain
-                         Main.Show()
-                         Pump()
+                         Main = OpenMain()
                          Dim Input As frmInput = Main.MdiChildren.OfType(Of frmInput).First()
                          Input.optCycleType_0.Checked = True
-                         Main.Run_But.PerformClick()
-                         Dim Until As Date = Now.AddSeconds(60)
-                         Do
-                             Application.DoEvents()
-                         Loop Until (Main.Run_But.Enabled And Not Main.BackgroundWorker1.IsBusy) Or Now > Until
+                         RunAndWait(Main)
                          Main.Schematic_But.PerformClick()
                          Dim Schematic = Main.MdiChildren.OfType(Of CycleOutFrm0).Single()
                          Schematic.Location = New Point(150, 100)

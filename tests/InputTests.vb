@@ -8,10 +8,8 @@ Public Class InputTests
 
     ''' <summary>The main window with Last.xml open (propane), or a new empty analysis after File > New.</summary>
     Private Function OpenAnalysis(ByRef Main As FormMain, ByVal NewAnalysis As Boolean) As frmInput
-        Dim Opened As New FormMain
+        Dim Opened As FormMain = OpenMain()
         WithMessages(Sub()
-                         Opened.Show()
-                         Pump()
                          If NewAnalysis Then Opened.NewToolStripMenuItem.PerformClick()
                          Pump()
                      End Sub)

@@ -8,21 +8,6 @@ Public Class MainWindowTests
 
     Private Shared ReadOnly CaseFolder As String = Path.Combine(Path.GetTempPath(), "cycledhx-main-tests")
 
-    ''' <summary>
-    ''' Shows a main window as the splash's Continue does, loading Last.xml as shipped (a run rewrites
-    ''' it); the start's own messages are the start test's.
-    ''' </summary>
-    Private Shared Function OpenMain() As FormMain
-        Start()
-        File.WriteAllText(Path.Combine(UserApplicationFolder, "Last.xml"), Global.CYCLE_D_HX.My.Resources.Resources.Last)
-        Dim Main As New FormMain
-        WithMessages(Sub()
-                         Main.Show()
-                         Pump()
-                     End Sub)
-        Return Main
-    End Function
-
     Private Shared Function Analysis(ByVal Main As FormMain) As frmInput
         Return Main.MdiChildren.OfType(Of frmInput).Single()
     End Function

@@ -9,14 +9,7 @@ Public Class RunTests
 
     ''' <summary>Shows a main window, which opens the last analysis, and sets single-stage HTF temperatures.</summary>
     Private Shared Function OpenMain(ByRef Input As frmInput) As FormMain
-        Dim Main As FormMain = Nothing
-        Start()
-        File.WriteAllText(Path.Combine(UserApplicationFolder, "Last.xml"), Global.CYCLE_D_HX.My.Resources.Resources.Last)
-        WithMessages(Sub()
-                         Main = New FormMain
-                         Main.Show()
-                         Pump()
-                     End Sub)
+        Dim Main As FormMain = TestSupport.OpenMain()
         Input = Main.MdiChildren.OfType(Of frmInput).First()
         Input.optCycleType_0.Checked = True
         Input.txtEvapHTFinRef.Text = "12"
@@ -24,20 +17,6 @@ Public Class RunTests
         Input.txtCondHTFinRef.Text = "35"
         Input.txtCondHTFoutRef.Text = "40"
         Return Main
-    End Function
-
-    ''' <summary>Clicks Run and pumps until the worker has finished; returns the message texts.</summary>
-    Private Shared Function RunAndWait(ByVal Main As FormMain, Optional ByVal Answer As DialogResult = DialogResult.OK, Optional ByVal Quit As Boolean = False) As List(Of String)
-        Return WithMessages(Sub()
-                                Main.Run_But.PerformClick()
-                                If Quit Then Application.OpenForms.OfType(Of FrmWait).First().QuitBut.PerformClick()
-                                Dim Until As Date = Now.AddSeconds(60)
-                                Do
-                                    Application.DoEvents()
-                                    Threading.Thread.Sleep(20)
-                                Loop Until (Main.Run_But.Enabled And Not Main.BackgroundWorker1.IsBusy) Or Now > Until
-                                Pump()
-                            End Sub, Answer)
     End Function
 
     Private Shared Function SummaryText() As String

@@ -48,4 +48,32 @@ Friend Module TestSupport
             Application.DoEvents()
         Next
     End Sub
+    ''' <summary>
+    ''' Shows a main window as the splash's Continue does, opening Last.xml as shipped (a run rewrites
+    ''' it); the start's own messages are the start test's.
+    ''' </summary>
+    Friend Function OpenMain() As FormMain
+        Start()
+        File.WriteAllText(Path.Combine(UserApplicationFolder, "Last.xml"), Global.CYCLE_D_HX.My.Resources.Resources.Last)
+        Dim Main As New FormMain
+        WithMessages(Sub()
+                         Main.Show()
+                         Pump()
+                     End Sub)
+        Return Main
+    End Function
+
+    ''' <summary>Clicks Run and pumps until the worker has finished; returns the message texts.</summary>
+    Friend Function RunAndWait(ByVal Main As FormMain, Optional ByVal Answer As DialogResult = DialogResult.OK, Optional ByVal Quit As Boolean = False) As List(Of String)
+        Return WithMessages(Sub()
+                                Main.Run_But.PerformClick()
+                                If Quit Then Application.OpenForms.OfType(Of FrmWait).First().QuitBut.PerformClick()
+                                Dim Until As Date = Now.AddSeconds(60)
+                                Do
+                                    Application.DoEvents()
+                                    Threading.Thread.Sleep(20)
+                                Loop Until (Main.Run_But.Enabled And Not Main.BackgroundWorker1.IsBusy) Or Now > Until
+                                Pump()
+                            End Sub, Answer)
+    End Function
 End Module
