@@ -18,7 +18,7 @@ Public Class FormCompressorData
     Private CompressorTableGrid As DataTable
     Private ListaFluidiDT As DataTable
     Private ListaFluidiDW As DataView = Nothing
-    Private var_IndexCompressor As Integer
+    Private var_IndexCompressor As Long
     Private var_NewCompressor As Boolean
 
     ''' <summary>
@@ -39,11 +39,11 @@ Public Class FormCompressorData
     ''' </summary>
     Private Const FormatTemperatures As String = "{0:N3}"
 
-    Friend Property IndexCompressor() As Integer
+    Friend Property IndexCompressor() As Long
         Get
             Return var_IndexCompressor
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As Long)
             var_IndexCompressor = value
         End Set
     End Property
@@ -439,6 +439,7 @@ Public Class FormCompressorData
 
         GridCompressor.Refresh()
         Dim CompTableSupport As DataTable = CType(GridCompressor.DataSource, DataTable)
+        GridCompressor.CancelEdit()
         ' The power header takes the SI unit string under both unit options.
         CompTableSupport.Columns(2).ColumnName = "Power Input [" + StringUnitElectricPowerSI + "]" 'Per modificare il nome della colonna
 
@@ -816,6 +817,7 @@ Public Class FormCompressorData
 
         'Aggiorno il Dataset della grid
         GridCompressor.Refresh()
+        GridCompressor.BindingContext(GridCompressor.DataSource).EndCurrentEdit()
 
         'Mi prendo i nomi delle colonne dalla table se potessi passarli altrimenti non funz
         NameColumsInputPowerDataBase = CompressorTableGrid.Columns(2).ColumnName
