@@ -464,6 +464,7 @@ Public Class FormCompressorData
             ' Row 0 of column 2 stays visible under every map, so the current cell is put on a row
             ' none of the branches below hides.
             GridCompressor.CurrentCell = GridCompressor.Item(2, 0)
+            GridCompressor.CancelEdit()
         End If
 
         'Cambio il visible delle linee che mi interessano

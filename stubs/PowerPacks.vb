@@ -1,6 +1,7 @@
 ' Stand-in for Microsoft.VisualBasic.PowerPacks (ShapeContainer, Shape, RectangleShape, LineShape,
 ' Printing.PrintForm), which can't be had on this machine. Only the members the program's designers and
-' FormCompressorData use: shapes are drawn plainly by their container; PrintForm writes the form's image.
+' FormCompressorData use: shapes are drawn plainly by their container; PrintForm prints the form's picture
+' taken from the screen, or writes it to the print file.
 Namespace Microsoft.VisualBasic.PowerPacks
 
     Public MustInherit Class Shape
@@ -114,13 +115,25 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
         End Sub
 
         Public Sub Print(printForm As Form, printFlags As PrintOption)
-            Dim full = New Rectangle(Point.Empty, printForm.Size)
-            Dim border = (printForm.Width - printForm.ClientSize.Width) \ 2
-            Dim area = If(printFlags = PrintOption.FullWindow OrElse printFlags = PrintOption.CompatibleModeFullWindow, full,
-                          Rectangle.Intersect(full, New Rectangle(New Point(border, printForm.Height - printForm.ClientSize.Height - border), printForm.ClientSize)))
-            Using whole As New Bitmap(full.Width, full.Height)
-                printForm.DrawToBitmap(whole, full)
-                Dim image = whole.Clone(area, whole.PixelFormat)
+            ' The picture is taken from the screen, so it shows the form as drawn, child controls included;
+            ' it is taken once the file dialog that may have called Print has closed.
+            Dim Later As New Timer With {.Interval = 300}
+            AddHandler Later.Tick, Sub()
+                                       Later.Dispose()
+                                       PrintNow(printForm, printFlags)
+                                   End Sub
+            Later.Start()
+        End Sub
+
+        Private Sub PrintNow(printForm As Form, printFlags As PrintOption)
+            Dim fullWindow = printFlags = PrintOption.FullWindow OrElse printFlags = PrintOption.CompatibleModeFullWindow
+            Dim area = If(Not fullWindow, printForm.RectangleToScreen(printForm.ClientRectangle),
+                          If(printForm.Parent Is Nothing, printForm.Bounds, printForm.Parent.RectangleToScreen(printForm.Bounds)))
+            printForm.Refresh()
+            Using image As New Bitmap(area.Width, area.Height)
+                Using g = Graphics.FromImage(image)
+                    g.CopyFromScreen(area.Location, Point.Empty, area.Size)
+                End Using
                 If PrintAction = System.Drawing.Printing.PrintAction.PrintToFile AndAlso Not String.IsNullOrEmpty(PrintFileName) Then
                     image.Save(PrintFileName.Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
                     Return
