@@ -107,9 +107,6 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
         Public Property PrinterSettings As System.Drawing.Printing.PrinterSettings
         Public Property PrintFileName As String
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(container As System.ComponentModel.IContainer)
             container?.Add(Me)
         End Sub
