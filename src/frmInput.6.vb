@@ -479,6 +479,8 @@ Partial Public Class frmInput
     Private Sub ButNewMap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButNewMap.Click
         Dim NewCompMap As New FormCompressorData
         NewCompMap.NewCompressor = True
+        ' The dialog reports the current map until one is stored, so Cancel or a declined overwrite keeps it.
+        NewCompMap.IndexCompressor = CLng(cboCompMaps.SelectedValue)
 
         ' The form stays disabled until the dialog has closed and the list has been reloaded.
         Me.Enabled = False
