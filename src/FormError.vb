@@ -162,6 +162,8 @@ Done:
 
     Private Sub FormError_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Buttons keep their X and move vertically; the text box only changes height.
+        ' Resizes before Load (Mono scales the form then) come before the offsets are measured.
+        If DiffButtonBottom = 0 Then Exit Sub
         For Each ctrl As Control In Me.Controls
             If TypeOf ctrl Is Button Then
                 Dim PoitButton As Point = New Point

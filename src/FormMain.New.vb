@@ -184,7 +184,8 @@ Partial Public Class FormMain
 
     Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) _
     Handles OpenFileDialog1.FileOk
-        OpenAnExistingFile(OpenFileDialog1.FileName)
+        ' Opened once the dialog has closed: Mono closes no window while a modal dialog is up.
+        BeginInvoke(New Action(Sub() OpenAnExistingFile(OpenFileDialog1.FileName)))
 
     End Sub
     Private Sub OpenAnExistingFile(ByVal FileNameComplete As String)
@@ -339,14 +340,14 @@ Partial Public Class FormMain
     Handles ReferenceStateToolStripMenuItem.Click
         Me.Enabled = False
         formRefState.ShowDialog()
+        ' Enabled again first: Mono closes no child of a disabled window.
+        Me.Enabled = True
         ' A changed reference state makes existing results stale, so they are closed and the user
         ' must run again.
         If formRefState.ChangeRefState Then
             CloseFormResultOpened()
             SetControlsAsBeforeRunnigSimulation()
         End If
-
-        Me.Enabled = True
 
     End Sub
 #End Region

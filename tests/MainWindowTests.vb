@@ -29,11 +29,12 @@ Public Class MainWindowTests
         Return Seen
     End Function
 
-    ''' <summary>Confirms a file dialog of the main window the way its OK button does.</summary>
+    ''' <summary>Confirms a file dialog of the main window the way its OK button does, and lets the opening run.</summary>
     Private Shared Sub ConfirmDialog(ByVal Main As FormMain, ByVal Dialog As FileDialog, ByVal FileName As String)
         Dialog.FileName = FileName
         Dim Handler = GetType(FormMain).GetMethod(If(TypeOf Dialog Is SaveFileDialog, "SaveFileDialog1_FileOk", "OpenFileDialog1_FileOk"), BindingFlags.NonPublic Or BindingFlags.Instance)
         Handler.Invoke(Main, {Dialog, New System.ComponentModel.CancelEventArgs})
+        Pump()
     End Sub
 
     Private Shared Function CaseFile(ByVal Name As String) As String
@@ -133,6 +134,8 @@ Public Class MainWindowTests
     Public Sub ReferenceStateDialogChangesTheStateAndHidesResults()
         Dim Main = OpenMain()
         Dim Old = BordConditions.RefState
+        RunAndWait(Main)
+        Assert.NotEmpty(Main.MdiChildren.OfType(Of SummaryResults))
         Dim RefState As formRefState = Nothing
         Dim Seen = WithDialog(Of formRefState)(Sub() Main.ReferenceStateToolStripMenuItem.PerformClick(),
                                                Sub(Dialog)
@@ -145,6 +148,8 @@ Public Class MainWindowTests
         Assert.Equal("IIR", BordConditions.RefStateString)
         Assert.True(RefState.ChangeRefState)
         Assert.True(Main.Enabled)
+        Assert.Empty(Main.MdiChildren.OfType(Of SummaryResults))
+        Assert.False(Main.DisplayResultsToolStripMenuItem.Enabled)
         BordConditions.RefState = Old
         Main.Close()
     End Sub
