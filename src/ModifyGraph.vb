@@ -344,6 +344,8 @@ Public Class ModifyGraph
     End Sub
 
     Private Sub OkBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkBut.Click
+        ' A box has refused its value (its message has been shown): nothing is taken.
+        If Not FlagControlsOk Then Exit Sub
         'Updates the values on the x Axis 
         SaveAxisModifies()
 
@@ -361,6 +363,7 @@ Public Class ModifyGraph
     End Sub
 
     Private Sub ApplyBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyBut.Click
+        If Not FlagControlsOk Then Exit Sub
         ' Set before saving, so Cancel restores the originals even if saving throws partway.
         FlagApplyPusched = True
 
@@ -449,6 +452,7 @@ Public Class ModifyGraph
     ''' then returns to the box.
     ''' </summary>
     Private Sub CheckTextBox(ByVal ActualControl As TextBox)
+        FlagControlsOk = True
         Try
             Dim textInsert As Double = ActualControl.Text
         Catch ex As InvalidCastException
@@ -462,6 +466,7 @@ Public Class ModifyGraph
     ''' Uses Single because the text ends up as a Font size.
     ''' </summary>
     Private Sub CheckTextBoxSingle(ByVal ActualControl As TextBox)
+        FlagControlsOk = True
         Try
             Dim textInsert As Single = ActualControl.Text
         Catch ex As InvalidCastException

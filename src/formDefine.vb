@@ -236,10 +236,6 @@ Public Class formDefine
         Dim TotalFluids As Integer
         Dim FormMixCompute As FormMixComp
 
-        ' This is set before the component count is checked, so it is True even when the dialog
-        ' closes with fewer than two components.
-        PushOk = True
-
         TotalFluids = ListaFluidiForNewMixtureDT.Rows.Count
         If TotalFluids >= 2 Then
             ReDim MixtureComponents(TotalFluids - 1)
@@ -288,6 +284,8 @@ Public Class formDefine
 
             'Read Information to  FormUDMixComp to perform calculation of properties-------------------------------
             If FormMixCompute.PushOk Then
+                ' The blend is taken only once its composition is confirmed.
+                PushOk = True
                 MixtureFeature = FormMixCompute.MixtureFeature
                 MixtureComponents = FormMixCompute.MixtureComponents
 

@@ -50,7 +50,7 @@ Partial Public Class frmInput
 
     ''' <summary>
     ''' Holds the current tab while FlagLetTabPageChange is False, that is between
-    ''' txtMiscEff_Leave's message about a bad effectiveness and the box's next leave.
+    ''' txtMiscEff_Leave's message about a bad effectiveness and a leave with the value in range.
     ''' </summary>
     Private Sub tabMain_Selecting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles tabMain.Selecting
         If Not FlagLetTabPageChange Then e.Cancel = True

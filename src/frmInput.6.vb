@@ -437,6 +437,8 @@ Partial Public Class frmInput
         ' This method has no Handles clause, so it runs only where it is attached with AddHandler.
         frameCond.Hide()
         frameGasCooler.Show()
+        ' On top of the UA and pressure-drop frame, which it overlaps.
+        frameGasCooler.BringToFront()
         ' FlagTranscritical follows which frame is visible: True while the gas-cooler frame is
         ' shown.
         FlagTranscritical = True

@@ -421,14 +421,15 @@ Partial Public Class frmInput
             txtMiscEff.Text = String.Format(Me.FormatEfficiencyStrings, myConv)
 
             ' The first bad leave on tab 1 shows the message and clears FlagLetTabPageChange. The
-            ' next leave then only resets the flag and refocuses, without a second message.
+            ' next leaves only refocus, without a second message, and set the flag again once the
+            ' value is in range.
             If (myConv <= 0 Or myConv > 1) And Me.tabMain.SelectedIndex = 1 And FlagLetTabPageChange = True Then
                 MsgBox("The liquid line/suction line heat exchanger effectiveness must be between 0 and 1 inclusive.")
                 Me.txtMiscEff.Focus()
                 FlagLetTabPageChange = False
                 FlagContolsOk = False
             ElseIf FlagLetTabPageChange = False Then
-                FlagLetTabPageChange = True
+                FlagLetTabPageChange = myConv > 0 And myConv <= 1
                 Me.txtMiscEff.Focus()
             ElseIf myConv <= 0 Then
                 Me.tabMain.SelectedIndex = 1

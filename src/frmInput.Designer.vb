@@ -947,7 +947,6 @@ Partial Class frmInput
         'cboCompMaps
         '
         Me.cboCompMaps.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboCompMaps.ItemHeight = 13
         Me.cboCompMaps.Location = New System.Drawing.Point(22, 42)
         Me.cboCompMaps.Name = "cboCompMaps"
         Me.cboCompMaps.Size = New System.Drawing.Size(196, 21)

@@ -170,6 +170,24 @@ Public Class FluidTests
                       End Sub)
     End Sub
 
+    ''' <summary>A new blend left before its composition is confirmed keeps the analysis's refrigerant.</summary>
+    <Fact>
+    Public Sub NewBlendLeftUnconfirmedKeepsTheRefrigerant()
+        InNewAnalysis(Sub(Analysis)
+                          OnDialog(Of FormPure)(Sub(P)
+                                                    SelectRow(P.lstPure, "NameFluidoFile", "R134A.FLD")
+                                                    P.cmdOk.PerformClick()
+                                                End Sub)
+                          Analysis.cmdPureFluid.PerformClick()
+                          ' One component only (refused), then two with the composition cancelled.
+                          For Each Files In {({"R32.FLD"}), ({"R32.FLD", "R125.FLD"})}
+                              OnDefine(Files, Sub(M) M.cmdCancel.PerformClick())
+                              Analysis.cmdDefineNewMixture.PerformClick()
+                              Assert.Equal("R134a", Analysis.REfNameLBL.Text)
+                          Next
+                      End Sub)
+    End Sub
+
     ''' <summary>Names the file in an open Mono save dialog and presses its Save button.</summary>
     Private Shared Sub SaveAs(ByVal Dialog As SaveFileDialog, ByVal Name As String)
         Dim Fields = GetType(FileDialog)

@@ -109,20 +109,26 @@ Public Class InputTests
     End Sub
 
     <Fact>
-    Public Sub TabChangeIsCancelledWhileFlagLetTabPageChangeIsFalse()
+    Public Sub BadEffectivenessHoldsTheTabUntilCorrected()
         Dim Main As FormMain = Nothing
         Dim Input = OpenAnalysis(Main, False)
-        ' txtMiscEff_Leave clears the flag with its message, but Mono's SelectedIndex focuses the tab
-        ' strip before Selecting, and that second Leave of the box sets the flag again; so it is set
-        ' here directly.
-        Dim Flag = GetType(frmInput).GetField("FlagLetTabPageChange", BindingFlags.NonPublic Or BindingFlags.Instance)
-
-        Flag.SetValue(Input, False)
         Input.tabMain.SelectedIndex = 1
-        Assert.Equal(2, Input.tabMain.SelectedIndex)
-        Flag.SetValue(Input, True)
-        Input.tabMain.SelectedIndex = 1
+        Input.optCycleType_0.Checked = True
+        Input.opt3EconOptimize_1.Checked = True
+        Pump()
+        ' A click on a tab focuses the strip (the box's Leave), then selects the tab.
+        Dim Click = Function(Text As String) WithMessages(Sub()
+                                                              Input.txtMiscEff.Focus()
+                                                              Input.txtMiscEff.Text = Text
+                                                              Input.tabMain.Focus()
+                                                              Pump()
+                                                              Input.tabMain.SelectedIndex = 2
+                                                              Pump()
+                                                          End Sub)
+        Assert.Equal({"The liquid line/suction line heat exchanger effectiveness must be between 0 and 1 inclusive."}, Click("1.5"))
         Assert.Equal(1, Input.tabMain.SelectedIndex)
+        Assert.Empty(Click("0.80"))
+        Assert.Equal(2, Input.tabMain.SelectedIndex)
         CloseMain(Main)
     End Sub
 
