@@ -1,9 +1,7 @@
 ' Stand-in for System.Windows.Forms.DataVisualization.Charting, whose Mono copy is hollow (it throws on
 ' every chart area and series). Only the members the program's Chart form and FrmPrint use; the drawing
 ' and the printing are handed on to ZedGraph (package ZedGraph 5.2.1).
-Imports System.Drawing.Imaging
 Imports System.Drawing.Printing
-Imports System.IO
 
 Namespace System.Windows.Forms.DataVisualization.Charting
 
@@ -19,7 +17,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Enum
 
     Public Enum SeriesChartType
-        Point = 0
         Line = 3
     End Enum
 
@@ -65,10 +62,9 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                     Points.Add(P.XValue, P.YValues(0))
                 Next
                 Dim Curve As ZedGraph.LineItem = Pane.AddCurve(S.Name, Points, S.Color, PaneSymbol(S.MarkerStyle))
-                Curve.Line.IsVisible = (S.ChartType = SeriesChartType.Line)
                 Curve.Line.Width = S.BorderWidth
                 Curve.Line.IsAntiAlias = True
-                Curve.Symbol.Size = S.MarkerSize
+                Curve.Symbol.Size = 5 ' the chart's default marker size
                 Curve.Symbol.Fill = New ZedGraph.Fill(S.Color)
             Next
             Pane.AxisChange(g)
@@ -155,7 +151,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Property Color As Color = Color.Black
         Public Property BorderWidth As Integer = 1
         Public Property MarkerStyle As MarkerStyle = MarkerStyle.None
-        Public Property MarkerSize As Integer = 5
         Public ReadOnly Property Points As New DataPointCollection
 
         Public Sub New(name As String)
@@ -191,19 +186,16 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
         ''' <summary>
         ''' Prints the chart on one page, within the page margins; with showPrintDialog the user chooses
-        ''' the printer first and Cancel prints nothing. With no printer installed (Mono then prints
-        ''' nothing, not even to a file) the page goes to a PNG picture in the Documents folder, named
-        ''' after the chart's window, and a message says where.
+        ''' the printer first and Cancel prints nothing.
         ''' </summary>
         Public Sub Print(showPrintDialog As Boolean)
             Using Document As New PrintDocument
-                If Not Document.PrinterSettings.IsValid Then
-                    PrintToPicture()
-                    Return
-                End If
                 Document.DocumentName = owner.FindForm().Text
+                ' Mono's printer pages draw text in points whatever the page unit, so the chart is drawn in points.
                 AddHandler Document.PrintPage, Sub(sender As Object, e As PrintPageEventArgs)
-                                                   owner.DrawChart(e.Graphics, e.MarginBounds)
+                                                   Dim M As Rectangle = e.MarginBounds
+                                                   e.Graphics.PageUnit = GraphicsUnit.Point
+                                                   owner.DrawChart(e.Graphics, New Rectangle(M.X * 72 \ 100, M.Y * 72 \ 100, M.Width * 72 \ 100, M.Height * 72 \ 100))
                                                End Sub
                 If showPrintDialog Then
                     Using Dialog As New PrintDialog
@@ -214,23 +206,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 End If
                 Document.Print()
             End Using
-        End Sub
-
-        ''' <summary>A landscape letter page at 100 dots per inch with half-inch margins.</summary>
-        Private Sub PrintToPicture()
-            Dim Name As String = owner.FindForm().Text
-            For Each Bad As Char In Path.GetInvalidFileNameChars()
-                Name = Name.Replace(Bad, "_"c)
-            Next
-            Dim FileName As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), Name & ".png")
-            Using Page As New Bitmap(1100, 850)
-                Using g As Graphics = Graphics.FromImage(Page)
-                    g.Clear(Color.White)
-                    owner.DrawChart(g, New Rectangle(50, 50, 1000, 750))
-                End Using
-                Page.Save(FileName, ImageFormat.Png)
-            End Using
-            MsgBox("No printer is installed: the chart was printed to " & FileName)
         End Sub
     End Class
 

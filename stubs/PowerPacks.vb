@@ -1,7 +1,7 @@
 ' Stand-in for Microsoft.VisualBasic.PowerPacks (ShapeContainer, Shape, RectangleShape, LineShape,
 ' Printing.PrintForm), which can't be had on this machine. Only the members the program's designers and
-' FormCompressorData use: shapes are drawn plainly by their container; PrintForm prints the form's picture
-' taken from the screen, or writes it to the print file.
+' FormCompressorData use: shapes are drawn plainly by their container; PrintForm prints the form's client
+' area, taken from the screen, on the printer or through the printer into the print file.
 Namespace Microsoft.VisualBasic.PowerPacks
 
     Public MustInherit Class Shape
@@ -89,16 +89,12 @@ End Namespace
 
 Namespace Microsoft.VisualBasic.PowerPacks.Printing
 
-    ''' <summary>Prints a form's image: to PrintFileName (as a PNG picture) for PrintToFile, else to the printer.</summary>
+    ''' <summary>Prints a form's client area on the printer, or for PrintToFile into PrintFileName (the printer's own output).</summary>
     Public Class PrintForm
         Inherits System.ComponentModel.Component
 
         Public Enum PrintOption
             ClientAreaOnly = 1
-            FullWindow = 2
-            CompatibleModeClientAreaOnly = 3
-            CompatibleModeFullWindow = 4
-            Scrollable = 5
         End Enum
 
         Public Property DocumentName As String = "document"
@@ -117,27 +113,25 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
             Dim Later As New Timer With {.Interval = 300}
             AddHandler Later.Tick, Sub()
                                        Later.Dispose()
-                                       PrintNow(printForm, printFlags)
+                                       PrintNow(printForm)
                                    End Sub
             Later.Start()
         End Sub
 
-        Private Sub PrintNow(printForm As Form, printFlags As PrintOption)
-            Dim fullWindow = printFlags = PrintOption.FullWindow OrElse printFlags = PrintOption.CompatibleModeFullWindow
-            Dim area = If(Not fullWindow, printForm.RectangleToScreen(printForm.ClientRectangle),
-                          If(printForm.Parent Is Nothing, printForm.Bounds, printForm.Parent.RectangleToScreen(printForm.Bounds)))
+        Private Sub PrintNow(printForm As Form)
+            Dim area = printForm.RectangleToScreen(printForm.ClientRectangle)
             printForm.Refresh()
             Using image As New Bitmap(area.Width, area.Height)
                 Using g = Graphics.FromImage(image)
                     g.CopyFromScreen(area.Location, Point.Empty, area.Size)
                 End Using
-                If PrintAction = System.Drawing.Printing.PrintAction.PrintToFile AndAlso Not String.IsNullOrEmpty(PrintFileName) Then
-                    image.Save(PrintFileName.Replace("\"c, IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
-                    Return
-                End If
                 Using doc As New System.Drawing.Printing.PrintDocument()
                     doc.DocumentName = DocumentName
                     If PrinterSettings IsNot Nothing Then doc.PrinterSettings = PrinterSettings
+                    If PrintAction = System.Drawing.Printing.PrintAction.PrintToFile Then
+                        doc.PrinterSettings.PrintToFile = True
+                        doc.PrinterSettings.PrintFileName = PrintFileName.Replace("\"c, IO.Path.DirectorySeparatorChar)
+                    End If
                     AddHandler doc.PrintPage, Sub(s, e) e.Graphics.DrawImage(image, e.MarginBounds.Location)
                     doc.Print()
                 End Using

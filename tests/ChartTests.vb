@@ -1,6 +1,6 @@
 ''' <summary>
-''' Job 7 (T-s and P-h diagrams, Modify graph) and job 8 (printing them) through Chart as
-''' FormMain.CreateChart builds it after a run of the last analysis, and the rules they rest on.
+''' Job 7 (T-s and P-h diagrams, Modify graph) through Chart as FormMain.CreateChart builds it after a
+''' run of the last analysis, and the rules they rest on.
 ''' </summary>
 Public Class ChartTests
 
@@ -100,31 +100,6 @@ Public Class ChartTests
             End With
             Assert.Equal(Color.Red, Ts.SeriesFeature.Rows(2)("Color"))
         Finally
-            Main.Close()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub PrintWritesEachDiagramToAPictureWithoutAPrinter()
-        Dim Main = RunMain()
-        Try
-            Main.Print_But.PerformClick()
-            Pump()
-            Dim Texts = WithMessages(Sub()
-                                         Forms.FrmPrint.Ts_StateDiagramBut.PerformClick()
-                                         Forms.FrmPrint.Ph_StateDiagramBut.PerformClick()
-                                     End Sub)
-            Assert.Equal(2, Texts.Count)
-            For Each Name In {"T-s", "P-h"}
-                Dim Picture As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), Name & " State Diagram - propane.png")
-                Assert.Contains("printed to " & Picture, String.Join("|", Texts))
-                Using Page As New Bitmap(Picture)
-                    Assert.Equal(1100, Page.Width)
-                End Using
-                File.Delete(Picture)
-            Next
-        Finally
-            Forms.FrmPrint.Close()
             Main.Close()
         End Try
     End Sub

@@ -143,44 +143,6 @@ Public Class CompressorDataTests
         WithMessages(Sub() Main.Close())
     End Sub
 
-    ''' <summary>Print: the sheet goes to the file named in the save dialog, as a picture of the dialog's client area.</summary>
-    <Fact>
-    Public Sub PrintWritesTheSheetToTheNamedFile()
-        Dim Main As FormMain = Nothing
-        Dim Input = OpenMaps(Main)
-        Dim Sheet As String = Path.Combine(Path.GetTempPath(), "Test sheet.xps")
-        File.Delete(Sheet)
-        Dim Area As Size
-        Using OnDialog(Sub(Dialog)
-                           Fill(Dialog, "Test printed map")
-                           Area = Dialog.ClientSize
-                           Dim Field = Function(Name As String) GetType(FileDialog).GetField(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Dialog.SaveFileDialog1)
-                           Using Answerer As New Timer With {.Interval = 100}
-                               AddHandler Answerer.Tick, Sub()
-                                                             If Not CType(Field("openSaveButton"), Button).Visible Then Return
-                                                             Answerer.Stop()
-                                                             CType(Field("fileNameComboBox"), ComboBox).Text = Sheet
-                                                             CType(Field("openSaveButton"), Button).PerformClick()
-                                                         End Sub
-                               Answerer.Start()
-                               Dialog.cmdPrint.PerformClick()
-                           End Using
-                           Dim Until As Date = Now.AddSeconds(10)
-                           Do Until File.Exists(Sheet) Or Now > Until
-                               Application.DoEvents()
-                               Threading.Thread.Sleep(20)
-                           Loop
-                           Dialog.cmdCancel.PerformClick()
-                       End Sub)
-            WithMessages(Sub() Input.ButNewMap.PerformClick())
-        End Using
-        Using Picture As New Bitmap(Sheet)
-            Assert.Equal(Area, Picture.Size)
-        End Using
-        Assert.Empty(ReadBase().Tables("TbGeneral").Select("FileName = 'Test printed map'"))
-        WithMessages(Sub() Main.Close())
-    End Sub
-
     ''' <summary>An empty name or coefficient is refused with its message and the dialog stays open.</summary>
     <Fact>
     Public Sub EmptyNameOrCoefficientIsRefused()
