@@ -1,0 +1,74 @@
+''' <summary>
+''' Job 8 (printing) through the PDF printer that stands in for a printer (README): the summary's Print
+''' reaches the printer with its text, and the schematic's picture, which Copy, Save as Image and Print
+''' share, holds the schematic.
+''' </summary>
+Public Class PrintTests
+
+    ''' <summary>Runs Act while the common dialog it opens is answered by Answer.</summary>
+    Private Shared Sub Answering(ByVal Act As Action, ByVal Answer As Action(Of Form))
+        Using Answerer As New Timer With {.Interval = 100}
+            AddHandler Answerer.Tick, Sub()
+                                          Dim Dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible And f.GetType().Name = "DialogForm")
+                                          If Dialog Is Nothing Then Return
+                                          Answerer.Stop()
+                                          Answer(Dialog)
+                                      End Sub
+            Answerer.Start()
+            Act()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PrintedSummaryReachesThePrinterAndSavedSchematicHoldsTheSchematic()
+        Dim Main = OpenMain()
+        Try
+            RunAndWait(Main)
+            ' cups-pdf writes into PDF in the home of the printing user's account, not $HOME.
+            Dim Folder = Path.Combine(File.ReadLines("/etc/passwd").Select(Function(l) l.Split(":"c)).First(Function(f) f(0) = Environment.UserName)(5), "PDF")
+            Dim Since As Date = Now.AddSeconds(-1)
+            Dim Summary = Application.OpenForms.OfType(Of SummaryResults).Single()
+            Dim Title As String = String.Join(" ", Summary.ResultText.Lines(0).Split({" "c}, StringSplitOptions.RemoveEmptyEntries))
+            ' Without a printer the print ends in the program's message, which is answered.
+            WithMessages(Sub() Answering(Sub() Summary.PrintBut.PerformClick(), Sub(Dialog) Dialog.Controls.OfType(Of Button).Single(Function(b) b.Text = "OK").PerformClick()))
+            Dim Printed As String = Nothing
+            Dim Until As Date = Now.AddSeconds(30)
+            Do While Printed Is Nothing And Now < Until
+                Threading.Thread.Sleep(500)
+                If Not Directory.Exists(Folder) Then Continue Do
+                For Each Pdf In New DirectoryInfo(Folder).GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= Since)
+                    Using Reader = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-raw """ & Pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                        If Reader.StandardOutput.ReadToEnd().Contains(Title) Then Printed = Pdf.FullName
+                    End Using
+                Next
+            Loop
+            Assert.NotNull(Printed)
+            File.Delete(Printed)
+
+            Main.Schematic_But.PerformClick()
+            Pump()
+            Dim Schematic = Main.MdiChildren.OfType(Of CycleOutFrm0).Single()
+            Dim Picture As String = Path.Combine(Path.GetTempPath(), "Test schematic.png")
+            File.Delete(Picture)
+            Dim Field = Function(Name As String) GetType(FileDialog).GetField(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Schematic.SaveFileDialog1)
+            Answering(Sub() Schematic.SaveImageBut.PerformClick(), Sub(Dialog)
+                                                                       CType(Field("fileNameComboBox"), ComboBox).Text = Picture
+                                                                       CType(Field("openSaveButton"), Button).PerformClick()
+                                                                   End Sub)
+            Using Saved As New Bitmap(Picture)
+                Dim Colours As New HashSet(Of Integer)
+                For x As Integer = 0 To Saved.Width - 1 Step 3
+                    For y As Integer = 0 To Saved.Height - 1 Step 3
+                        Colours.Add(Saved.GetPixel(x, y).ToArgb())
+                    Next
+                Next
+                ' Values in their boxes bring the text's shades besides the window and box colours.
+                Assert.True(Colours.Count > 10, Colours.Count & " colours")
+            End Using
+            File.Delete(Picture)
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+End Class
