@@ -53,7 +53,12 @@ Partial Public Class frmInput
     ''' txtMiscEff_Leave's message about a bad effectiveness and a leave with the value in range.
     ''' </summary>
     Private Sub tabMain_Selecting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles tabMain.Selecting
-        If Not FlagLetTabPageChange Then e.Cancel = True
+        If Not FlagLetTabPageChange Then
+            e.Cancel = True
+            ' Under Mono the click on the tab keeps the mouse captured while the box's message is
+            ' shown, and the next click would go to the tab strip.
+            tabMain.Capture = False
+        End If
     End Sub
 
     ''' <summary>
