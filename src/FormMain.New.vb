@@ -339,14 +339,14 @@ Partial Public Class FormMain
     Handles ReferenceStateToolStripMenuItem.Click
         Me.Enabled = False
         formRefState.ShowDialog()
+        ' Enabled again first: under Mono the children of a disabled window don't close.
+        Me.Enabled = True
         ' A changed reference state makes existing results stale, so they are closed and the user
         ' must run again.
         If formRefState.ChangeRefState Then
             CloseFormResultOpened()
             SetControlsAsBeforeRunnigSimulation()
         End If
-
-        Me.Enabled = True
 
     End Sub
 #End Region

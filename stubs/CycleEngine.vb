@@ -7,7 +7,13 @@
 ' Model: steady cycle, refrigerant-side saturation temperatures found from the heat-transfer-fluid
 ' temperatures and either UA (Q = UA * LMTD, refrigerant at the mean of its inlet and outlet saturation
 ' temperatures) or an imposed mean temperature difference; isentropic compressor efficiency; isenthalpic
-' valves; adiabatic lines whose drop is given as a saturation-temperature drop.
+' valves; adiabatic lines whose drop is given as a saturation-temperature drop. A volumetric efficiency gives its
+' compressor's displacement (in simulate mode the low-pressure one sets the flow). The high-pressure compressor of
+' the three-stage cycle compresses in two stages of its own (1st- and 2nd-stage efficiencies), split at the
+' geometric mean pressure with nothing injected between them.
+' Not modelled (no effect here): the heat exchangers' flow arrangement, smooth or enhanced tubes, and the
+' circuit optimisation in simulate mode.
+' Return code: 0 finished, 1 failed (messages in ERREF.txt), 2 stopped by DETECTSUB.
 ' State points (array index; the schematics show index + 1):
 '   0 suction side after the LLSL-HX, 1 compressor suction, 2 compressor discharge, 3 condenser inlet,
 '   4/5 condenser saturated vapour/liquid, 6 condenser exit, 7 expansion-valve inlet, 8 evaporator inlet,
@@ -22,12 +28,12 @@
 '   points 11-22 of this cycle leave per mole (PostData divides them by the molar mass).
 ' RefDataOut: 0/1 evaporator/condenser mass flux kg/(m2 s), 2/3 evaporator refrigerant-/HTF-side
 ' thermal resistance K/W, 4/5 the same for the condenser, 6/9 evaporator/condenser friction parameter
-' kg/(m s), 7/8 condenser/evaporator temperature glide K.
+' kg/(m s), 7/8 condenser/evaporator temperature glide K (0: a blend is pseudo-pure in PropertyModel.vb).
 ' Reference files in the user folder (impose + establish reference writes them, simulate reads them):
 '   DUA.dat  evaporator UA W/K, condenser UA W/K, evaporator area m2, condenser area m2
-'   DPD.dat  evaporator drop kPa, condenser drop kPa, evaporator mass flux, condenser mass flux
-'   CompCoeff.dat  compressor displacement m3/s (or map multiplier), low-stage isentropic efficiency,
-'                  compressor option of the reference run (1 efficiencies, 2 map)
+'   DPD.dat  evaporator drop kPa, condenser drop kPa
+'   CompCoeff.dat  compressor displacement m3/s (or map multiplier), 0 (a line nothing reads), compressor
+'                  option of the reference run (1 efficiencies, 2 map; frmInput reads it)
 Imports System.IO
 Imports System.Text
 Imports System.Threading
@@ -58,6 +64,11 @@ Namespace CYCLE_D_HX
             End Sub
         End Class
 
+        ''' <summary>Thrown where the heat-exchanger iteration sees the stop that DETECTSUB asked for.</summary>
+        Private Class RunStopped
+            Inherits Exception
+        End Class
+
         ' Inputs
         Private ii(29) As Integer
         Private hd(119) As Double
@@ -72,10 +83,10 @@ Namespace CYCLE_D_HX
         Private Te, Tc, PGasCooler, ParamA, ParamB As Double
         Private pInt, pInt2 As Double
         Private mEvap, mCond, mInj, Qevap, Qcond, Qmotor, Wshaft, Wel As Double
-        Private Displacement, MapMultiplier, DpEvap, DpCond, LmtdEvap, LmtdCond, UAevap, UAcond As Double
+        Private Displacement, DisplacementHigh, MapMultiplier, DpEvap, DpCond, LmtdEvap, LmtdCond, UAevap, UAcond As Double
         Private Messages As New List(Of String)
         ' Reference (simulate mode)
-        Private RefUAe, RefUAc, RefAe, RefAc, RefDpE, RefDpC, RefGe, RefGc, RefDisp As Double
+        Private RefUAe, RefUAc, RefAe, RefAc, RefDpE, RefDpC, RefDisp As Double
 
         Friend Shared Sub RequestStop(ByVal icontrol As Integer)
             If icontrol = 1 Then Interlocked.Exchange(StopFlag, 1)
@@ -133,7 +144,7 @@ Namespace CYCLE_D_HX
         End Function
 
         Private Function Calculate(ByVal Files() As String, ByVal T() As Double, ByVal p() As Double, ByVal h() As Double, ByVal s() As Double, ByVal v() As Double, ByVal RefOut() As Double) As Integer
-            Dim Ok As Boolean = False
+            Dim Code As Integer = 1
             Try
                 UnitSystem = ii(0)
                 TransMode = ii(2)
@@ -145,13 +156,20 @@ Namespace CYCLE_D_HX
                 FillOutputs(T, p, h, s, v, RefOut)
                 WriteReports()
                 If SimMode = 2 Then WriteReference()
-                Ok = True
+                Code = 0
+            Catch ex As RunStopped
+                ' The reports and reference files of the last finished run stay. The callers still read the state
+                ' points (PostData shows its "unrealistic input" message for empty ones) and ERREF.txt (content
+                ' asks to view diagnostics): they get the cycle where the iteration stood, and no message.
+                FillOutputs(T, p, h, s, v, RefOut)
+                Messages.Clear()
+                Code = 2
             Catch ex As EngineFailure
                 Messages.Add(ex.Message)
             Catch ex As Exception
                 Messages.Add("The cycle calculation failed: " & ex.Message)
             End Try
-            If Not Ok Then
+            If Code = 1 Then
                 Array.Clear(T, 0, T.Length) : Array.Clear(p, 0, p.Length) : Array.Clear(h, 0, h.Length)
                 Array.Clear(s, 0, s.Length) : Array.Clear(v, 0, v.Length) : Array.Clear(RefOut, 0, RefOut.Length)
             End If
@@ -159,7 +177,7 @@ Namespace CYCLE_D_HX
                 File.WriteAllLines(Path.Combine(UserFolder, "ERREF.txt"), Messages.ToArray(), New UTF8Encoding(False))
             Catch ex As Exception
             End Try
-            Return If(Ok, 0, 1)
+            Return Code
         End Function
 
 #Region "Units of the inputs"
@@ -427,7 +445,6 @@ Namespace CYCLE_D_HX
             Dim Relax As Double = If(SimMode = 3, 0.5, 1.0)
             Dim Converged As Boolean = False
             For It As Integer = 1 To 300
-                If Stopping Then Exit For
                 EvalCycle(a, b)
                 LmtdEvap = If(UAevap > 0, Qevap * 1000 / UAevap, UserDT(hd(38)))
                 If LmtdEvap <= 0 Then Throw New EngineFailure("The evaporator UA or temperature difference must be positive.")
@@ -447,9 +464,11 @@ Namespace CYCLE_D_HX
                     Converged = True
                     Exit For
                 End If
+                If Stopping Then Exit For
             Next
             EvalCycle(a, b)
-            If Not Converged And Not Stopping Then Throw New EngineFailure("The heat-exchanger balances did not converge.")
+            If Stopping Then Throw New RunStopped()
+            If Not Converged Then Throw New EngineFailure("The heat-exchanger balances did not converge.")
         End Sub
 
         ''' <summary>Refrigerant temperature that gives the mean temperature difference Lmtd with a fluid going from Tin to Tout.</summary>
@@ -550,6 +569,7 @@ Namespace CYCLE_D_HX
                     Pt(13) = Compress(Pt(1), pInt, Eff(24), ElLow)
                     Pt(11) = PH(pInt, (mEvap * Pt(13).h + mInj * Pt(12).h) / mCond)
                     Pt(2) = Compress(Pt(11), p2, Eff(28), ElHigh)
+                    DisplacementHigh = mCond * Pt(11).v / Eff(30)
                     Shaft = mEvap * (Pt(13).h - Pt(1).h) + mCond * (Pt(2).h - Pt(11).h)
                 Case Else
                     Dim Geo As Boolean = ii(11) <> 2
@@ -572,7 +592,8 @@ Namespace CYCLE_D_HX
                     Pt(13) = PH(pInt, (mEvap * Pt(11).h + (mMid - mEvap) * Pt(12).h) / mMid)
                     Pt(14) = Compress(Pt(13), pInt2, Eff(25), ElLow)
                     Pt(15) = PH(pInt2, (mMid * Pt(14).h + (mCond - mMid) * Pt(16).h) / mCond)
-                    Pt(2) = Compress(Pt(15), p2, Eff(28), ElHigh)
+                    Pt(2) = Compress(Compress(Pt(15), Math.Sqrt(pInt2 * p2), Eff(28), ElHigh), p2, Eff(29), ElHigh)
+                    DisplacementHigh = mCond * Pt(15).v / Eff(30)
                     Shaft = mEvap * (Pt(11).h - Pt(1).h) + mMid * (Pt(14).h - Pt(13).h)
                     Dim ShaftHigh As Double = mCond * (Pt(2).h - Pt(15).h)
                     Wel = Shaft / ElLow + ShaftHigh / ElHigh
@@ -711,12 +732,12 @@ Namespace CYCLE_D_HX
         End Function
 
         Private Sub ReadReference()
-            Dim UA() As Double = ReadNumbers(RefFile("DUA.dat"), 4), Dp() As Double = ReadNumbers(RefFile("DPD.dat"), 4)
+            Dim UA() As Double = ReadNumbers(RefFile("DUA.dat"), 4), Dp() As Double = ReadNumbers(RefFile("DPD.dat"), 2)
             Dim Comp() As Double = ReadNumbers(RefFile("CompCoeff.dat"), 3)
             If UA(0) <= 0 Or Comp(0) <= 0 Then Throw New EngineFailure("No reference run was found: run an Impose case with Establish Reference first.")
             If CInt(Comp(2)) <> ii(3) Then Throw New EngineFailure("The reference run used the other compressor option (efficiencies or map); run a new reference.")
             RefUAe = UA(0) : RefUAc = UA(1) : RefAe = UA(2) : RefAc = UA(3)
-            RefDpE = Dp(0) : RefDpC = Dp(1) : RefGe = Dp(2) : RefGc = Dp(3)
+            RefDpE = Dp(0) : RefDpC = Dp(1)
             RefDisp = Comp(0)
             ' The present heat-transfer areas scale the reference UA.
             Dim Ae As Double = UserArea(hd(40)), Ac As Double = UserArea(hd(47))
@@ -727,14 +748,11 @@ Namespace CYCLE_D_HX
 
         Private Sub WriteReference()
             Dim Inv As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
-            Dim RefOut(9) As Double
-            HxValues(RefOut)
             Dim UAc As Double = If(LmtdCond > 0, Qcond * 1000 / LmtdCond, 0)
             File.WriteAllLines(RefFile("DUA.dat"), {(Qevap * 1000 / LmtdEvap).ToString("R", Inv), UAc.ToString("R", Inv),
                                                    UserArea(hd(40)).ToString("R", Inv), UserArea(hd(47)).ToString("R", Inv)})
-            File.WriteAllLines(RefFile("DPD.dat"), {DpEvap.ToString("R", Inv), DpCond.ToString("R", Inv), RefOut(0).ToString("R", Inv), RefOut(1).ToString("R", Inv)})
-            File.WriteAllLines(RefFile("CompCoeff.dat"), {If(ii(3) = 2, MapMultiplier, Displacement).ToString("R", Inv),
-                                                         If(CycleType = 0, hd(5), hd(24)).ToString("R", Inv), ii(3).ToString(Inv)})
+            File.WriteAllLines(RefFile("DPD.dat"), {DpEvap.ToString("R", Inv), DpCond.ToString("R", Inv)})
+            File.WriteAllLines(RefFile("CompCoeff.dat"), {If(ii(3) = 2, MapMultiplier, Displacement).ToString("R", Inv), "0", ii(3).ToString(Inv)})
         End Sub
 #End Region
 
@@ -755,10 +773,7 @@ Namespace CYCLE_D_HX
                 h(i) = Pt(i).h * PerMole : s(i) = Pt(i).s * PerMole : v(i) = Pt(i).v * PerMole
             Next
             HxValues(RefOut)
-            If nc > 1 Then
-                RefOut(7) = If(TransMode < 4, SatP(Pt(4).p, 2).T - SatP(Pt(4).p, 1).T, 0)
-                RefOut(8) = SatP(Pt(9).p, 2).T - SatP(Pt(9).p, 1).T
-            End If
+            RefOut(7) = 0 : RefOut(8) = 0 ' the glides PostData reads for a blend: none, a blend is pseudo-pure here
         End Sub
 
         Private Function CycleName() As String
@@ -805,6 +820,10 @@ Namespace CYCLE_D_HX
             Return If(u = 2, String.Format("{0,10:F2} lb/h", kgs * 7936.64), String.Format("{0,10:F5} kg/s", kgs))
         End Function
 
+        Private Shared Function FV(ByVal u As Integer, ByVal m3s As Double) As String
+            Return If(u = 2, String.Format("{0,10:F3} ft³/min", m3s * 2118.88), String.Format("{0,10:F3} m³/h", m3s * 3600))
+        End Function
+
         Private Shared Function FUA(ByVal u As Integer, ByVal WK As Double) As String
             Return If(u = 2, String.Format("{0,10:F2} Btu/(h °F)", WK / 0.527527926), String.Format("{0,10:F2} W/K", WK))
         End Function
@@ -830,11 +849,8 @@ Namespace CYCLE_D_HX
             sb.AppendLine(String.Format("  COP (with fans and controls)  {0,10:F3}", Qnet() / Wtotal()))
             sb.AppendLine("  Refrigerant mass flow, evap.  " & FM(u, mEvap))
             sb.AppendLine("  Refrigerant mass flow, cond.  " & FM(u, mCond))
-            If u = 2 Then
-                sb.AppendLine(String.Format("  Compressor displacement       {0,10:F3} ft³/min", Displacement * 2118.88))
-            Else
-                sb.AppendLine(String.Format("  Compressor displacement       {0,10:F3} m³/h", Displacement * 3600))
-            End If
+            sb.AppendLine("  Compressor displacement       " & FV(u, Displacement))
+            If CycleType >= 2 Then sb.AppendLine("  High-pressure displacement    " & FV(u, DisplacementHigh))
             sb.AppendLine(String.Format("  Pressure ratio                {0,10:F3}", Pt(2).p / Pt(1).p))
             If CycleType > 0 Then sb.AppendLine("  Intermediate pressure         " & FP(u, pInt))
             If CycleType = 3 Then sb.AppendLine("  High intermediate pressure    " & FP(u, pInt2))

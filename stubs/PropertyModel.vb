@@ -4,10 +4,10 @@
 ' Units: T K, p kPa, D mol/L, h and e J/mol, s Cv Cp J/(mol K), w m/s, hjt K/kPa, molar mass g/mol.
 Namespace CYCLE_D_HX
 
-    ''' <summary>One fluid file: the header facts (lines 6, 8-12) and the ideal-gas heat capacity.</summary>
+    ''' <summary>One fluid file: the header facts (lines 6, 9-12) and the ideal-gas heat capacity.</summary>
     Friend Class FluidFile
         Friend Name As String
-        Friend Wm, Tnbp, Tc, Pc, Dc, Acf As Double
+        Friend Wm, Tc, Pc, Dc, Acf As Double
         ''' <summary>Cp0 = c0 + c1 T + c2 T^2 + c3 T^3, J/(mol K).</summary>
         Friend Cp0(3) As Double
 
@@ -39,7 +39,7 @@ Namespace CYCLE_D_HX
                 Dim Lines() As String = IO.File.ReadAllLines(FilePath)
                 Dim F As New FluidFile
                 F.Name = Lines(0).Split("!"c)(0).Trim()
-                F.Wm = FirstNumber(Lines(5)) : F.Tnbp = FirstNumber(Lines(7)) : F.Tc = FirstNumber(Lines(8))
+                F.Wm = FirstNumber(Lines(5)) : F.Tc = FirstNumber(Lines(8))
                 F.Pc = FirstNumber(Lines(9)) : F.Dc = FirstNumber(Lines(10)) : F.Acf = FirstNumber(Lines(11))
                 Dim CpLine = Lines.Skip(12).First(Function(L) L.TrimStart().StartsWith("CP0", StringComparison.OrdinalIgnoreCase))
                 Dim Parts = CpLine.Split("!"c)(0).Split({" "c, ControlChars.Tab}, StringSplitOptions.RemoveEmptyEntries)
@@ -74,7 +74,7 @@ Namespace CYCLE_D_HX
         Friend Const R As Double = 8.314462618
         Private Const T0 As Double = 298.15, P0 As Double = 101.325, Sqrt2 As Double = 1.4142135623730951
         Private Const Undefined As Double = -9999990.0
-        Friend Wm, Tc, Pc, Dc, Acf, Tnbp As Double
+        Friend Wm, Tc, Pc, Dc, Acf As Double
         Private Cp0(3) As Double
         Private Kappa, Ac, B As Double
         ''' <summary>Reference-state offsets added to h and s.</summary>
@@ -87,7 +87,7 @@ Namespace CYCLE_D_HX
             For i = 0 To Components.Length - 1
                 Dim Xi As Double = X(i) / Sum
                 With Components(i)
-                    Wm += Xi * .Wm : Tc += Xi * .Tc : Pc += Xi * .Pc : Acf += Xi * .Acf : Tnbp += Xi * .Tnbp
+                    Wm += Xi * .Wm : Tc += Xi * .Tc : Pc += Xi * .Pc : Acf += Xi * .Acf
                     Vc += Xi / .Dc
                     For k = 0 To 3 : Cp0(k) += Xi * .Cp0(k) : Next
                 End With
@@ -334,50 +334,6 @@ Namespace CYCLE_D_HX
             End If
             St.p = p : St.q = q : St.Dl = Dl : St.Dv = Dv
         End Sub
-
-        ''' <summary>State at p and h.</summary>
-        Friend Function PH(ByVal p As Double, ByVal h As Double, ByVal St As FluidState, ByRef herr As String) As Integer
-            Return PX(p, h, True, St, herr)
-        End Function
-
-        ''' <summary>State at p and s.</summary>
-        Friend Function PS(ByVal p As Double, ByVal s As Double, ByVal St As FluidState, ByRef herr As String) As Integer
-            Return PX(p, s, False, St, herr)
-        End Function
-
-        ''' <summary>Finds the state at p where h (IsH) or s equals Target: two-phase or by bisection in T.</summary>
-        Private Function PX(ByVal p As Double, ByVal Target As Double, ByVal IsH As Boolean, ByVal St As FluidState, ByRef herr As String) As Integer
-            Dim Name As String = If(IsH, "PHFLSH", "PSFLSH")
-            If Double.IsNaN(p) OrElse Double.IsNaN(Target) OrElse p <= 0 Then herr = "[" & Name & " error 1] bad input" : Return 1
-            Dim TLo As Double = 0.1 * Tc, THi As Double = 3 * Tc
-            If p < Pc Then
-                Dim Ts, Dl, Dv As Double
-                If SatP(p, Ts, Dl, Dv, herr) = 0 Then
-                    Dim L As New FluidState, V As New FluidState
-                    Therm(Ts, Dl, L) : Therm(Ts, Dv, V)
-                    Dim XL As Double = If(IsH, L.h, L.s), XV As Double = If(IsH, V.h, V.s)
-                    If Target >= XL And Target <= XV Then
-                        Mix(Ts, p, Dl, Dv, (Target - XL) / (XV - XL), St)
-                        Return 0
-                    End If
-                    If Target < XL Then THi = Ts Else TLo = Ts
-                End If
-            End If
-            For Grow = 1 To 20
-                If TP(THi, p, St, herr) <> 0 Then Return 2
-                If If(IsH, St.h, St.s) >= Target Then Exit For
-                TLo = THi : THi *= 2
-            Next
-            For Iter = 1 To 200
-                Dim Tm As Double = (TLo + THi) / 2
-                If TP(Tm, p, St, herr) <> 0 Then Return 2
-                If If(IsH, St.h, St.s) > Target Then THi = Tm Else TLo = Tm
-                If THi - TLo < 0.0000001 Then Exit For
-            Next
-            If Math.Abs(If(IsH, St.h, St.s) - Target) <= 0.001 * (1 + Math.Abs(Target)) Then Return 0
-            herr = "[" & Name & " error 2] no state at " & p & " kPa with " & If(IsH, "h = ", "s = ") & Target
-            Return 2
-        End Function
 #End Region
 
     End Class

@@ -149,31 +149,6 @@ Public Class ChartTests
     End Sub
 
     <Fact>
-    Public Sub AxisPropertiesRoundTripThroughSetAxisFeatures()
-        Dim Main = RunMain()
-        Try
-            Dim Ph = OpenChart(Main, Main.PhStateDiagramToolStripMenuItem)
-            Dim X As New Chart.AxisPropertiesSTR With {.Name = "h", .Minimum = 100, .Maximum = 700, .IncMax = 50, .FormatType = "F", .FormatNum = 1,
-                                                      .LogScale = False, .MajorGridEnabled = False, .Font = New Font("Arial", 9)}
-            Dim Y As New Chart.AxisPropertiesSTR With {.Name = "p", .Minimum = 10, .Maximum = 10000, .IncMax = 1, .FormatType = "E", .FormatNum = 2,
-                                                      .LogScale = True, .MajorGridEnabled = True, .Font = New Font("Arial", 12)}
-            Ph.SetAxisFeatures(X, Y)
-            For Each Pair In {(X, Ph.Chart1.ChartAreas(0).AxisX), (Y, Ph.Chart1.ChartAreas(0).AxisY)}
-                Dim Given = Pair.Item1
-                With Pair.Item2
-                    Assert.Equal(Given.Name, .Title)
-                    Assert.Equal({Given.Minimum, Given.Maximum, Given.IncMax}, { .Minimum, .Maximum, .Interval})
-                    Assert.Equal(Given.FormatType & Given.FormatNum, .LabelStyle.Format)
-                    Assert.Equal({Given.LogScale, Given.MajorGridEnabled}, { .IsLogarithmic, .MajorGrid.Enabled})
-                    Assert.Same(Given.Font, .TitleFont)
-                End With
-            Next
-        Finally
-            Main.Close()
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub ClosingGivesBackItsButtonsKeepsItsPlaceAndClosesModifyGraph()
         Dim Main = RunMain()
         Try

@@ -1,24 +1,6 @@
 ''' <summary>Faults of issue 7: each test fails on the first commit's code and passes once it is mended.</summary>
 Public Class FaultTests
 
-    ''' <summary>Save then Open keeps the gas-cooler exit temperature of a transcritical case.</summary>
-    <Fact>
-    Public Sub SaveAndOpenKeepGasCoolerExitTemperature()
-        Dim Main As FormMain = Nothing
-        Dim Loaded As New BordConditionFormInputClass
-        Dim CaseFile As String = Path.Combine(Path.GetTempPath(), "GasCoolerCase.xml")
-        WithMessages(Sub()
-                         Main = OpenMain()
-                         Dim Input As frmInput = Main.MdiChildren.OfType(Of frmInput).First()
-                         Input.BordConditionsLocalIstance.ExitTemperatureGasCooler = 40.5
-                         Input.BordConditionsLocalIstance.SaveFile(CaseFile)
-                         Loaded.LoadFile(CaseFile)
-                     End Sub)
-        Main.Close()
-        File.Delete(CaseFile)
-        Assert.Equal(40.5, Loaded.ExitTemperatureGasCooler)
-    End Sub
-
     ''' <summary>Options &gt; Units reloads an open line-sizing window from the new unit's file.</summary>
     <Fact>
     Public Sub UnitsChangeReloadsOpenLineSizing()

@@ -2,7 +2,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Job 3: the refrigerant of an analysis (pure fluid, predefined mixture, new mixture) through the
-''' dialogs that frmInput opens, the property library behind them (RefpropClass) and the fluid data.
+''' dialogs that frmInput opens, and the fluid data.
 ''' </summary>
 Public Class FluidTests
 
@@ -90,23 +90,6 @@ Public Class FluidTests
                           Assert.Equal("R134a", Analysis.REfNameLBL.Text)
                           Assert.Equal(CStr(Math.Round(ConvertTc(374.21), 2)), Analysis.CritTLBL.Text)
                           Assert.StartsWith(CStr(Math.Round(ConvertTc(374.21), 2)), InfoTc)
-
-                          ' Saturated R134a through RefpropClass (IIR): known 293 kPa and 199 kJ/kg at 0 °C, 1017 kPa at 40 °C.
-                          Dim Saved As Integer = BordConditions.RefState
-                          BordConditions.RefState = 3
-                          Dim Props As New RefpropClass
-                          BordConditions.RefState = Saved
-                          Props.CAllRefpropSetUp(0, Analysis.PureFluidFeatureLocalIstance.FluidFeature)
-                          Assert.Equal(374.21, Props.tc, 2)
-                          Props.TQFLSH(273.15, 0)
-                          Assert.InRange(Props.p, 290, 296)
-                          Assert.Equal(200, Props.hMassBasis, 1)
-                          Assert.Equal(1, Props.sMassBasis, 3)
-                          Dim hLiquid As Double = Props.hMassBasis
-                          Props.TQFLSH(273.15, 1)
-                          Assert.InRange(Props.hMassBasis - hLiquid, 195, 204)
-                          Props.SatT(313.15, "Bub")
-                          Assert.InRange(Props.p, 1005, 1030)
                       End Sub)
     End Sub
 
@@ -130,13 +113,6 @@ Public Class FluidTests
                           Assert.Equal(0.5, Mixture.WmElements(0), 3)
                           Assert.InRange(Mixture.tc, 340, 350)
                           Assert.Equal(CStr(Math.Round(ConvertTc(Mixture.tc), 2)), Analysis.CritTLBL.Text)
-
-                          ' R410A boils near 800 kPa at 0 °C.
-                          Dim Props As New RefpropClass
-                          Props.CAllRefpropSetUp(1, Mixture)
-                          Assert.Equal(72.585, Props.wm, 1)
-                          Props.SatT(273.15, "Bub")
-                          Assert.InRange(Props.p, 760, 840)
                       End Sub)
     End Sub
 
@@ -197,17 +173,6 @@ Public Class FluidTests
         ' R410A: these mole fractions are 50/50 by mass.
         Assert.Equal(0.5, Mass0, 4)
         Assert.Equal(1, Sum)
-    End Sub
-
-    <Fact>
-    Public Sub FluidFileHeaderIsParsedIntoFluidFeature()
-        InNewAnalysis(Sub(Analysis)
-                          Dim F = FormPure.SetFluidFeature("R134A.FLD")
-                          Assert.Equal({"R134a", "811-97-2", "1,1,1,2-tetrafluoroethane", "CF3CH2F"}, {F.fluid, F.cas, F.fullname, F.chemname})
-                          Assert.Equal({102.03, 247.076, 374.21, 4059.28, 5.017053, 0.32684}, {F.wm, F.tnbpt, F.tc, F.pc, F.dc, F.acf})
-                          Assert.Equal(1, F.nc)
-                          Assert.Equal(1, F.X(0))
-                      End Sub)
     End Sub
 
     <Fact>

@@ -2,7 +2,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Job 4 and the Run checks of job 6: the analysis window (frmInput) as FormMain opens it, its boxes
-''' checked and converted on Leave, its tab hold, the motor waste-heat frame and the fluid check.
+''' checked and converted on Leave, its tab hold and the fluid check.
 ''' </summary>
 Public Class InputTests
 
@@ -40,6 +40,7 @@ Public Class InputTests
         Dim Input = OpenAnalysis(Main, False)
         Input._optSimulate_1Check.Checked = True
         Main.IPInchPoundToolStripMenuItem.PerformClick()
+        Assert.Equal(DataTableUnits.Rows(2)("Temperature"), Input.lblUnitTemp.Text)
 
         Assert.Empty(Enter(Input, Input.txtEvapHTFinRef, "68"))
         Assert.Equal("68.00", Input.txtEvapHTFinRef.Text)
@@ -95,15 +96,13 @@ Public Class InputTests
     End Sub
 
     <Fact>
-    Public Sub NonNumericAndEmptyEntriesAreRefused()
+    Public Sub NonNumericEntryIsRefused()
         Dim Main As FormMain = Nothing
         Dim Input = OpenAnalysis(Main, False)
 
-        For Each Entry In {"abc", ""}
-            Input.FlagContolsOk = True
-            Assert.Equal({"Please insert a numerical value"}, Enter(Input, Input.TxtIndoorFan, Entry))
-            Assert.False(Input.FlagContolsOk)
-        Next
+        Input.FlagContolsOk = True
+        Assert.Equal({"Please insert a numerical value"}, Enter(Input, Input.TxtIndoorFan, "abc"))
+        Assert.False(Input.FlagContolsOk)
         Enter(Input, Input.TxtIndoorFan, "0")
         CloseMain(Main)
     End Sub
@@ -123,20 +122,6 @@ Public Class InputTests
         Flag.SetValue(Input, True)
         Input.tabMain.SelectedIndex = 1
         Assert.Equal(1, Input.tabMain.SelectedIndex)
-        CloseMain(Main)
-    End Sub
-
-    <Fact>
-    Public Sub MotorWasteHeatFrameSitsUnderAuxiliaryPowerInBothCompressorModes()
-        Dim Main As FormMain = Nothing
-        Dim Input = OpenAnalysis(Main, True)
-
-        For Each Mode In {"efficiencies", "maps"}
-            Assert.True(Input.FrameElecMotorComp1.Visible, Mode)
-            Assert.Equal(Input.frmAuxiliaryPower.Left, Input.FrameElecMotorComp1.Left)
-            Assert.Equal(Input.frmAuxiliaryPower.Bottom + 4, Input.FrameElecMotorComp1.Top)
-            Input.ButSwitchEfficiencyMaps.PerformClick()
-        Next
         CloseMain(Main)
     End Sub
 

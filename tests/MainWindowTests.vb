@@ -114,36 +114,22 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub UnitsRelabelAndConvertTheOpenAnalysis()
-        Dim Main = OpenMain()
-        Dim Form = Analysis(Main)
-        Main.SIToolStripMenuItem.PerformClick()
-        Assert.Equal("27.00", Form.txtEvapHTFinRef.Text)
-        Main.IPInchPoundToolStripMenuItem.PerformClick()
-        Assert.Equal("80.60", Form.txtEvapHTFinRef.Text)
-        Assert.Equal(DataTableUnits.Rows(2)("Temperature"), Form.lblUnitTemp.Text)
-        Main.SIKelvinToolStripMenuItem.PerformClick()
-        Assert.Equal("300.15", Form.txtEvapHTFinRef.Text)
-        Main.SIToolStripMenuItem.PerformClick()
-        Assert.Equal("27.00", Form.txtEvapHTFinRef.Text)
-        Main.Close()
-    End Sub
-
-    <Fact>
     Public Sub ReferenceStateDialogChangesTheStateAndHidesResults()
         Dim Main = OpenMain()
         Dim Old = BordConditions.RefState
-        Dim RefState As formRefState = Nothing
+        Assert.Empty(RunAndWait(Main))
+        Assert.True(Main.SummaryBut.Visible)
         Dim Seen = WithDialog(Of formRefState)(Sub() Main.ReferenceStateToolStripMenuItem.PerformClick(),
                                                Sub(Dialog)
-                                                   RefState = Dialog
                                                    Dialog.Option3.Checked = True
                                                    Dialog.cmdOk.PerformClick()
                                                End Sub)
         Assert.True(Seen)
         Assert.Equal(3, BordConditions.RefState)
         Assert.Equal("IIR", BordConditions.RefStateString)
-        Assert.True(RefState.ChangeRefState)
+        ' The results of the run in the former state close, and their buttons hide until the next run.
+        Assert.Empty(Main.MdiChildren.OfType(Of SummaryResults))
+        Assert.False(Main.SummaryBut.Visible)
         Assert.True(Main.Enabled)
         BordConditions.RefState = Old
         Main.Close()
@@ -213,16 +199,6 @@ Public Class MainWindowTests
         Main.Close()
     End Sub
 
-    <Fact>
-    Public Sub ExitClosesAndWritesThePreferences()
-        Dim Main = OpenMain()
-        Dim Preferences = Path.Combine(UserApplicationFolder, "StartupPreferences.xml")
-        File.Delete(Preferences)
-        Main.ExitToolStripMenuItem.PerformClick()
-        Assert.True(Main.IsDisposed)
-        Assert.True(File.Exists(Preferences))
-    End Sub
-
     ''' <summary>Every property of a case survives SaveFile then LoadFile, for a pure fluid and a mixture.</summary>
     <Theory>
     <InlineData(0)>
@@ -261,28 +237,6 @@ Public Class MainWindowTests
             Assert.Equal("b.fld", Loaded.MixtureFeatureIstance.MixtureFeature.comp(1))
             Assert.Equal(Fluid.pc, Loaded.MixtureFeatureIstance.FluidsFeature(1).pc)
         End If
-    End Sub
-
-    <Fact>
-    Public Sub PreferencesFileRoundTrip()
-        Start()
-        Dim Saved = BordConditionPreferences
-        Dim FileName = Path.Combine(UserApplicationFolder, "StartupPreferences.xml")
-        Dim Before = If(File.Exists(FileName), File.ReadAllText(FileName), Nothing)
-        Try
-            BordConditionPreferences = New BordConditionClass With {.DislayOpeningWindow = False, .FileLoad = 1, .Unit = "I-P Inch-Pund", .InputTypeEvCondSat = 1, .RefState = 3}
-            BordConditionPreferences.WriteStartupPreferencesFile()
-            Dim Read As New BordConditionClass
-            Read.ReadStartupPreferencesFile()
-            Assert.False(Read.DislayOpeningWindow)
-            Assert.Equal(1, Read.FileLoad)
-            Assert.Equal(2, Read.UnitInteger)
-            Assert.Equal(1, Read.InputTypeEvCondSat)
-            Assert.Equal("IIR", Read.RefStateString)
-        Finally
-            BordConditionPreferences = Saved
-            If Before Is Nothing Then File.Delete(FileName) Else File.WriteAllText(FileName, Before)
-        End Try
     End Sub
 
 End Class

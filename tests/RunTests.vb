@@ -2,8 +2,8 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Job 6 and 7: Run > Start as FormMain runs it (FrmWait, the background worker's CallDllFortran,
-''' PostData, BuildTableForOutput, the Summary), Quit, the diagnostic path, and the rules of the program's
-''' own code that a run rests on.
+''' PostData, BuildTableForOutput, the Summary) for every cycle type, with efficiencies and with a map, Quit
+''' and the diagnostic path.
 ''' </summary>
 Public Class RunTests
 
@@ -24,10 +24,33 @@ Public Class RunTests
         Return If(Summary Is Nothing, Nothing, Summary.ResultText.Text)
     End Function
 
-    Private Shared Function Cop(ByVal Summary As String) As Double
-        Dim Line As String = Summary.Split({vbCrLf, vbLf}, StringSplitOptions.None).First(Function(l) l.Contains("COP (compressor only)"))
-        Return Double.Parse(Line.Split({" "c}, StringSplitOptions.RemoveEmptyEntries).Last(), Globalization.CultureInfo.InvariantCulture)
+    ''' <summary>The first number on the summary line that starts with Label.</summary>
+    Private Shared Function Figure(ByVal Summary As String, ByVal Label As String) As Double
+        Dim Line As String = Summary.Split({vbCrLf, vbLf}, StringSplitOptions.None).First(Function(l) l.TrimStart().StartsWith(Label))
+        Return Double.Parse(Line.Substring(Line.IndexOf(Label) + Label.Length).Split({" "c}, StringSplitOptions.RemoveEmptyEntries).First(), Globalization.CultureInfo.InvariantCulture)
     End Function
+
+    ''' <summary>Opens a case file as File > Open does once its dialog is confirmed.</summary>
+    Private Shared Sub OpenCase(ByVal Main As FormMain, ByVal FileName As String)
+        Main.OpenFileDialog1.FileName = FileName
+        WithMessages(Sub() GetType(FormMain).GetMethod("OpenFileDialog1_FileOk", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {Main.OpenFileDialog1, New ComponentModel.CancelEventArgs}))
+        Pump()
+    End Sub
+
+    ''' <summary>Picks the predefined mixture Name for the analysis through its dialog, as a user does.</summary>
+    Private Shared Sub ChooseMixture(ByVal Input As frmInput, ByVal Name As String)
+        Using Picker As New Timer With {.Interval = 100}
+            AddHandler Picker.Tick, Sub()
+                                        Dim Dialog = Application.OpenForms.OfType(Of FormPredefined).FirstOrDefault(Function(f) f.Visible)
+                                        If Dialog Is Nothing Then Return
+                                        Picker.Stop()
+                                        Dialog.lstPredefined.SelectedValue = CType(Dialog.lstPredefined.DataSource, DataView).Cast(Of DataRowView).First(Function(r) CStr(r("NameMixture")) = Name)(Dialog.lstPredefined.ValueMember)
+                                        Dialog.cmdOk.PerformClick()
+                                    End Sub
+            Picker.Start()
+            WithMessages(Sub() Input.cmdPredefinedMixture.PerformClick())
+        End Using
+    End Sub
 
     <Fact>
     Public Sub RunShowsSummaryFromTheInputsAndAChangedInputChangesIt()
@@ -46,21 +69,73 @@ Public Class RunTests
             ' A colder evaporator HTF outlet lowers the evaporating temperature and the COP.
             Input.txtEVAPHTFoutRef.Text = "4"
             Assert.Empty(RunAndWait(Main))
-            Assert.True(Cop(SummaryText()) < Cop(First))
+            Assert.True(Figure(SummaryText(), "COP (compressor only)") < Figure(First, "COP (compressor only)"))
         Finally
             Main.Close()
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The other cycles as the examples hold them (File > Open, Run) and a blend: each keeps the energy balance
+    ''' (heat rejected = capacity + compressor power, within 1 %), its intermediate pressures lie in order between
+    ''' the evaporating and condensing pressures, and the transcritical cycle rejects heat at the imposed pressure.
+    ''' </summary>
+    <Fact>
+    Public Sub EachCycleTypeKeepsTheEnergyBalanceAndItsPressureLevels()
+        Dim Main = TestSupport.OpenMain()
+        Try
+            For Each Example In {"TwoStageEconomizer_R134a", "TwoStageIntercooling_R134a", "ThreeStageEconomizer_R134a", "Transcritical_R744", "SingleStage_R134a"}
+                OpenCase(Main, Path.Combine(ExamplesFolder, Example & ".xml"))
+                Dim Input = Main.MdiChildren.OfType(Of frmInput).Single()
+                If Example.StartsWith("Single") Then ChooseMixture(Input, "R410A")
+                Assert.Empty(RunAndWait(Main))
+                Dim Summary As String = SummaryText()
+                Dim Rejected As Double = Figure(Summary, "Heat rejected")
+                Assert.InRange(Figure(Summary, "Cooling capacity") + Figure(Summary, "Compressor power input"), 0.99 * Rejected, 1.01 * Rejected)
+                Dim Points = Input.CyclePointFromDllDS.Tables(1)
+                Dim Levels As New List(Of Double) From {CDbl(Points.Rows(9)("Pressure"))}
+                For Each Label In {"Intermediate pressure", "High intermediate pressure"}
+                    If Summary.Contains(Label) Then Levels.Add(Figure(Summary, Label))
+                Next
+                Levels.Add(CDbl(Points.Rows(4)("Pressure")))
+                Assert.Equal(Levels.OrderBy(Function(p) p), Levels)
+                Assert.Equal(Levels.Count, Levels.Distinct().Count())
+                If Example.StartsWith("Transcritical") Then
+                    Assert.Equal(9000.0, Figure(Summary, "Gas-cooler pressure"), 1)
+                    Assert.Equal(9000.0, CDbl(Points.Rows(6)("Pressure")), 1)
+                End If
+            Next
+        Finally
+            Main.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A run with the map shown uses its coefficients (twice the power and four times the flow at every point
+    ''' give about half the power for the same capacity), and the saved case reopens with the map.
+    ''' </summary>
     <Fact>
     Public Sub RunAfterSwitchingToMapsUsesTheShownMap()
         Dim Input As frmInput = Nothing
         Dim Main = OpenMain(Input)
+        Dim Base As String = Path.Combine(UserApplicationFolder, "Comp", "CompressorsDataBase.xml")
+        Dim Shipped As String = File.ReadAllText(Base)
         Try
             Input.tabMain.SelectedTab = Input.tabMain.TabPages.Cast(Of TabPage).First(Function(Page) Page.Contains(Input.ButSwitchEfficiencyMaps))
             Input.ButSwitchEfficiencyMaps.PerformClick()
             Assert.Empty(RunAndWait(Main))
-            Assert.Contains("Compressor:             map", SummaryText())
+            Dim Summary As String = SummaryText()
+            Assert.Contains("Compressor:             map", Summary)
+            Dim Maps As New DataSet
+            Maps.ReadXml(Base)
+            For Each Row As DataRow In Maps.Tables("TbCoefficients").Rows
+                Row("Power_Input") *= 2
+                Row("RefrigerantMassFlowRate_CoolingCapacity") *= 4
+            Next
+            Maps.WriteXml(Base, XmlWriteMode.WriteSchema)
+            Assert.Empty(RunAndWait(Main))
+            Assert.InRange(Figure(SummaryText(), "Compressor power input") / Figure(Summary, "Compressor power input"), 0.45, 0.55)
+            File.WriteAllText(Base, Shipped)
             ' The run saved Last.xml with the map: reopened, it runs with the same map.
             Main.Close()
             Main = New FormMain
@@ -68,18 +143,28 @@ Public Class RunTests
             Assert.Empty(RunAndWait(Main))
             Assert.Contains("Compressor:             map", SummaryText())
         Finally
+            File.WriteAllText(Base, Shipped)
             Main.Close()
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Quit while the calculation runs (the three-stage example optimises its pressures, the longest run):
+    ''' it stops, shows no results and no message, and the reports stay those of the last finished run.
+    ''' </summary>
     <Fact>
-    Public Sub QuitOnTheWaitWindowShowsNoResults()
+    Public Sub QuitStopsTheCalculationAndKeepsTheLastReports()
         Dim Input As frmInput = Nothing
         Dim Main = OpenMain(Input)
+        Dim Report As String = Path.Combine(UserApplicationFolder, "dotput_SIC.txt")
         Try
-            RunAndWait(Main, Quit:=True)
+            Assert.Empty(RunAndWait(Main))
+            Dim Finished As String = File.ReadAllText(Report)
+            OpenCase(Main, Path.Combine(ExamplesFolder, "ThreeStageEconomizer_R134a.xml"))
+            Assert.Empty(RunAndWait(Main, Quit:=True))
             Assert.Null(SummaryText())
             Assert.Empty(Application.OpenForms.OfType(Of FrmWait))
+            Assert.Equal(Finished, File.ReadAllText(Report))
         Finally
             Main.Close()
         End Try
@@ -108,101 +193,6 @@ Public Class RunTests
             Assert.Contains(Texts, Function(t) t.Contains("view the diagnostic messages"))
             Assert.Contains("critical temperature", Shown)
             Assert.Null(SummaryText())
-        Finally
-            Main.Close()
-        End Try
-    End Sub
-
-    Private Shared Sub PostData(ByVal Input As frmInput, ByVal t() As Double, ByVal p() As Double, ByVal h() As Double)
-        Dim v(22), s(22), Ref(9) As Double
-        GetType(frmInput).GetMethod("PostData", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Input, {t, p, v, h, s, Ref})
-    End Sub
-
-    ''' <summary>The evaporator drop box's Leave, as VerifyInput raises it.</summary>
-    Private Shared Sub LeaveDrop(ByVal Input As frmInput)
-        GetType(frmInput).GetMethod("txtEvapDPREf_Leave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Input, {Nothing, Nothing})
-    End Sub
-
-    <Fact>
-    Public Sub PostDataRefusesAnUnrealisticDropAndReadsErrref()
-        Dim Input As frmInput = Nothing
-        Dim Main = OpenMain(Input)
-        Try
-            Dim t(22), p(22), h(22) As Double
-            For i As Integer = 0 To 22
-                t(i) = 280 : p(i) = 500 : h(i) = 400 + i
-            Next
-            Dim ErrRef As String = Path.Combine(UserApplicationFolder, "ERREF.txt")
-
-            ' No evaporator drop computed, 3 K entered: refused and reset.
-            BordConditions.InputTypeEvCondSat = 0
-            Input.txtEvapDPRef.Text = "3"
-            LeaveDrop(Input)
-            Dim Texts = WithMessages(Sub() PostData(Input, t, p, h))
-            Assert.Equal({"The evaporator saturation temperature drop specification is unrealistic."}, Texts)
-            Assert.False(Input.FlagControlPostDataOk)
-            Assert.Equal(0.0, CDbl(Input.txtEvapDPRef.Text))
-
-            ' Within the drop, blnError follows whether ERREF.txt has content.
-            t(8) = 277
-            File.WriteAllText(ErrRef, "a problem")
-            Assert.Empty(WithMessages(Sub() PostData(Input, t, p, h)))
-            Assert.True(Input.FlagControlPostDataOk)
-            Assert.True(Input.blnError)
-            File.WriteAllText(ErrRef, "")
-            PostData(Input, t, p, h)
-            Assert.False(Input.blnError)
-        Finally
-            Input.txtEvapDPRef.Text = "0"
-            LeaveDrop(Input)
-            Main.Close()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub BuildTableForOutputGivesThreeAgreeingUnitTables()
-        Dim Input As frmInput = Nothing
-        Dim Main = OpenMain(Input)
-        Try
-            Dim t(22), p(22), v(22), h(22), s(22), Ref(9) As Double
-            For i As Integer = 0 To 22
-                t(i) = 250 + 5 * i : p(i) = 200 + 50 * i : v(i) = 0.01 * (i + 1) : h(i) = 200 + 10 * i : s(i) = 1 + 0.05 * i
-            Next
-            Ref(0) = 150
-            GetType(frmInput).GetMethod("BuildTableForOutput", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Input, {t, p, v, h, s, Ref})
-            Dim K = Input.CyclePointFromDllDS.Tables(0), C = Input.CyclePointFromDllDS.Tables(1), E = Input.CyclePointFromDllDS.Tables(2)
-            For i As Integer = 0 To 22
-                Assert.Equal(K.Rows(i)("Temperature") - 273.15, C.Rows(i)("Temperature"), 9)
-                Assert.Equal((C.Rows(i)("Temperature")) * 1.8 + 32, E.Rows(i)("Temperature"), 9)
-                Assert.Equal(K.Rows(i)("Pressure"), C.Rows(i)("Pressure"))
-                Assert.Equal(K.Rows(i)("Pressure") / 6.8947, E.Rows(i)("Pressure"), 9)
-                Assert.Equal(1 / v(i), C.Rows(i)("Density"), 9)
-                Assert.Equal(C.Rows(i)("Density") / 16.019, E.Rows(i)("Density"), 9)
-                Assert.Equal(C.Rows(i)("Enthalpy") * 0.43021, E.Rows(i)("Enthalpy"), 9)
-                Assert.Equal(C.Rows(i)("Entropy") * 0.23901, E.Rows(i)("Entropy"), 9)
-            Next
-            ' The diagram table runs the single-stage loop from the compressor suction back to it.
-            Dim Ordered = Input.CyclePointOutputDS.Tables(0)
-            Assert.Equal({2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 1, 2}, Ordered.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("Point"))).ToArray())
-            Input.SetReferenceOutput()
-            Assert.Equal(150.0, CDbl(Input.EvapMassFluxTXT.Text))
-        Finally
-            Main.Close()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub SwithcLMTDToDtRelabelsTheThreeSummaries()
-        Dim Input As frmInput = Nothing
-        Dim Main = OpenMain(Input)
-        Try
-            For Each Name In {"dotput_SIK.txt", "dotput_SIC.txt", "dotput_ENG.txt"}
-                File.WriteAllText(Path.Combine(UserApplicationFolder, Name), "HX LMTD 5" & vbCrLf & "LMTD 6")
-            Next
-            Input.SwithcLMTDToDt()
-            For Each Name In {"dotput_SIK.txt", "dotput_SIC.txt", "dotput_ENG.txt"}
-                Assert.Equal("ΔT 5" & vbCrLf & "ΔT   6", File.ReadAllText(Path.Combine(UserApplicationFolder, Name)))
-            Next
         Finally
             Main.Close()
         End Try

@@ -63,12 +63,24 @@ Friend Module TestSupport
         Return Main
     End Function
 
-    ''' <summary>Clicks Run and pumps until the worker has finished; returns the message texts.</summary>
+    ''' <summary>
+    ''' Clicks Run and pumps until the worker has finished; returns the message texts. With Quit, Quit is
+    ''' clicked once the worker's CallDllFortran hands the case to the engine (it makes the user folder the
+    ''' current one just before), so that it comes while the engine runs.
+    ''' </summary>
     Friend Function RunAndWait(ByVal Main As FormMain, Optional ByVal Answer As DialogResult = DialogResult.OK, Optional ByVal Quit As Boolean = False) As List(Of String)
+        If Quit Then Directory.SetCurrentDirectory(Path.GetTempPath())
         Return WithMessages(Sub()
                                 Main.Run_But.PerformClick()
-                                If Quit Then Application.OpenForms.OfType(Of FrmWait).First().QuitBut.PerformClick()
                                 Dim Until As Date = Now.AddSeconds(60)
+                                Do While Quit AndAlso Path.GetFullPath(Directory.GetCurrentDirectory()) <> Path.GetFullPath(UserApplicationFolder) And Now < Until
+                                    Application.DoEvents()
+                                    Threading.Thread.Sleep(1)
+                                Loop
+                                If Quit Then
+                                    Threading.Thread.Sleep(10)
+                                    Application.OpenForms.OfType(Of FrmWait).First().QuitBut.PerformClick()
+                                End If
                                 Do
                                     Application.DoEvents()
                                     Threading.Thread.Sleep(20)
