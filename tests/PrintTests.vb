@@ -28,7 +28,8 @@ Public Class PrintTests
             Dim Folder = Path.Combine(File.ReadLines("/etc/passwd").Select(Function(l) l.Split(":"c)).First(Function(f) f(0) = Environment.UserName)(5), "PDF")
             Dim Since As Date = Now.AddSeconds(-1)
             Dim Summary = Application.OpenForms.OfType(Of SummaryResults).Single()
-            Dim Title As String = String.Join(" ", Summary.ResultText.Lines(0).Split({" "c}, StringSplitOptions.RemoveEmptyEntries))
+            ' Its first and last lines, as pdftotext gives them: the whole summary is on the paper.
+            Dim Ends = {Summary.ResultText.Lines.First(), Summary.ResultText.Lines.Last(Function(l) l.Trim() <> "")}.Select(Function(l) String.Join(" ", l.Split({" "c}, StringSplitOptions.RemoveEmptyEntries))).ToList()
             ' Without a printer the print ends in the program's message, which is answered.
             WithMessages(Sub() Answering(Sub() Summary.PrintBut.PerformClick(), Sub(Dialog) Dialog.Controls.OfType(Of Button).Single(Function(b) b.Text = "OK").PerformClick()))
             Dim Printed As String = Nothing
@@ -38,7 +39,8 @@ Public Class PrintTests
                 If Not Directory.Exists(Folder) Then Continue Do
                 For Each Pdf In New DirectoryInfo(Folder).GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= Since)
                     Using Reader = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-raw """ & Pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                        If Reader.StandardOutput.ReadToEnd().Contains(Title) Then Printed = Pdf.FullName
+                        Dim Text = Reader.StandardOutput.ReadToEnd()
+                        If Ends.All(Function(l) Text.Contains(l)) Then Printed = Pdf.FullName
                     End Using
                 Next
             Loop
