@@ -614,6 +614,7 @@ Partial Class frmInput
         '
         'GroupBox1
         '
+        Me.GroupBox1.Controls.Add(Me.txtMiscEff)
         Me.GroupBox1.Controls.Add(Me.opt3EconOptimize_1)
         Me.GroupBox1.Controls.Add(Me.lblIntermediatePressure)
         Me.GroupBox1.Controls.Add(Me.lblIntermediatePressureUnit)
@@ -621,7 +622,6 @@ Partial Class frmInput
         Me.GroupBox1.Controls.Add(Me.lblIntermediatePressureHighStage)
         Me.GroupBox1.Controls.Add(Me.lblUnitMiscEff)
         Me.GroupBox1.Controls.Add(Me.opt3EconOptimize_0)
-        Me.GroupBox1.Controls.Add(Me.txtMiscEff)
         Me.GroupBox1.Controls.Add(Me.lblIntermediatePressureLowStage)
         Me.GroupBox1.Controls.Add(Me.lblUnitIntermediatePressureLowStage)
         Me.GroupBox1.Controls.Add(Me.lblUnitIntermediatePressureHighStage)

@@ -115,6 +115,9 @@ Public Class InputTests
         Input.optCycleType_0.Checked = True
         Input.opt3EconOptimize_1.Checked = True
         Pump()
+        ' The box lies over its option's label (wider under Mono), where a user clicks and reads it.
+        Dim Box = Input.txtMiscEff
+        Assert.Same(Box, Box.Parent.GetChildAtPoint(Box.Location + New Size(4, Box.Height \ 2)))
         ' A click on a tab focuses the strip (the box's Leave), then selects the tab.
         Dim Click = Function(Text As String) WithMessages(Sub()
                                                               Input.txtMiscEff.Focus()
