@@ -293,14 +293,7 @@ Public Class CycleOutFrm0
                                        Me.Bounds.Width, Me.Height - TitleBarHeight)
 
         Dim TitleBarFull As New Bitmap(Me.Bounds.Width, Me.Bounds.Height)
-        ' Taken from the screen, in front, with the client area where the crop expects it: under Mono,
-        ' DrawToBitmap paints only the window's background.
-        BringToFront()
-        Refresh()
-        Application.DoEvents()
-        Using FromScreen As Graphics = Graphics.FromImage(TitleBarFull)
-            FromScreen.CopyFromScreen(PointToScreen(New Point(-BorderHeight, -TitleBarHeight)), Point.Empty, Bounds.Size)
-        End Using
+        DrawFromScreen(Me, TitleBarFull, New Point(BorderHeight, TitleBarHeight))
 
         bitmap = New Bitmap(rect.Width, rect.Height)
         Using g As Graphics = Graphics.FromImage(bitmap)

@@ -254,14 +254,7 @@ Public Class CycleOutFrm1
         Dim formGraphics As Graphics
         Dim CopyForm As New Bitmap(Bounds.Width, Bounds.Height)
 
-        ' Taken from the screen, in front, with the client area where the crop expects it: under Mono,
-        ' DrawToBitmap paints only the window's background.
-        BringToFront()
-        Refresh()
-        Application.DoEvents()
-        Using FromScreen As Graphics = Graphics.FromImage(CopyForm)
-            FromScreen.CopyFromScreen(PointToScreen(New Point(-BorderX, -HeightTB)), Point.Empty, Bounds.Size)
-        End Using
+        DrawFromScreen(Me, CopyForm, New Point(BorderX, HeightTB))
         ' create a Bitmap to hold the image of the Graphics object
         formGraphicsImage = New Bitmap(formBounds.Width, formBounds.Height)
 

@@ -289,14 +289,7 @@ Public Class CycleOutFrm2
         Dim formArea As New Rectangle(0, th, Me.Bounds.Width, Me.Height - th)
         ' Get an image of the entire form, so we can grab the desired area from it.
         Using wholeForm As New System.Drawing.Bitmap(Me.Bounds.Width, Me.Bounds.Height)
-            ' Taken from the screen, in front, with the client area where the crop expects it: under Mono,
-            ' DrawToBitmap paints only the window's background.
-            BringToFront()
-            Refresh()
-            Application.DoEvents()
-            Using FromScreen As Graphics = Graphics.FromImage(wholeForm)
-                FromScreen.CopyFromScreen(PointToScreen(New Point(-bw, -th)), Point.Empty, Bounds.Size)
-            End Using
+            DrawFromScreen(Me, wholeForm, New Point(bw, th))
             ' Copy the image and return the result.
             FullBipmap = New System.Drawing.Bitmap(formArea.Width, formArea.Height)
             Using g As Graphics = Graphics.FromImage(FullBipmap)

@@ -259,14 +259,7 @@ Public Class CycleOutFrm3
         Dim SourceRectangle As New Rectangle(0, HeightBorder, Bounds.Width, Height - HeightBorder)
 
         Dim SourceBitmap As Bitmap = New Bitmap(Bounds.Width, Bounds.Height)
-        ' Taken from the screen, in front, with the client area where the crop expects it: under Mono,
-        ' DrawToBitmap paints only the window's background.
-        BringToFront()
-        Refresh()
-        Application.DoEvents()
-        Using FromScreen As Graphics = Graphics.FromImage(SourceBitmap)
-            FromScreen.CopyFromScreen(PointToScreen(New Point(-WidthBorder, -HeightBorder)), Point.Empty, Bounds.Size)
-        End Using
+        DrawFromScreen(Me, SourceBitmap, New Point(WidthBorder, HeightBorder))
 
         Dim DestBitmap As Bitmap = New Bitmap(SourceRectangle.Width, SourceRectangle.Height)
         Dim g As Graphics = System.Drawing.Graphics.FromImage(DestBitmap)

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Helpers shared by the input forms, and the enumerations that name the cycle and refrigerant codes.
+''' Helpers shared by the forms, and the enumerations that name the cycle and refrigerant codes.
 ''' </summary>
 Public Module Methods
 
@@ -39,5 +39,19 @@ Public Module Methods
         UnitLabel = CStr(DataTableUnits.Rows(UnitRow).Item("Temperature"))
         Return TZero
     End Function
+
+    ''' <summary>
+    ''' Draws Window into Picture as it stands on the screen, in front, its client area at Offset from
+    ''' the picture's corner (what DrawToBitmap gives on Windows; under Mono, DrawToBitmap paints only
+    ''' the window's background).
+    ''' </summary>
+    Public Sub DrawFromScreen(ByVal Window As Form, ByVal Picture As Bitmap, ByVal Offset As Point)
+        Window.BringToFront()
+        Window.Refresh()
+        Application.DoEvents()
+        Using FromScreen As Graphics = Graphics.FromImage(Picture)
+            FromScreen.CopyFromScreen(Window.PointToScreen(New Point(-Offset.X, -Offset.Y)), Point.Empty, Window.Bounds.Size)
+        End Using
+    End Sub
 
 End Module

@@ -164,13 +164,6 @@ Public Class FluidTests
                       End Sub)
     End Sub
 
-    ''' <summary>Names the file in an open Mono save dialog and presses its Save button.</summary>
-    Private Shared Sub SaveAs(ByVal Dialog As SaveFileDialog, ByVal Name As String)
-        Dim Fields = GetType(FileDialog)
-        CType(Fields.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog), ComboBox).Text = Name
-        CType(Fields.GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog), Button).PerformClick()
-    End Sub
-
     <Fact>
     Public Sub MixCompConvertsMoleFractionsToMassFractions()
         Dim Mass0, Sum As Double

@@ -5,20 +5,6 @@
 ''' </summary>
 Public Class PrintTests
 
-    ''' <summary>Runs Act while the common dialog it opens is answered by Answer.</summary>
-    Private Shared Sub Answering(ByVal Act As Action, ByVal Answer As Action(Of Form))
-        Using Answerer As New Timer With {.Interval = 100}
-            AddHandler Answerer.Tick, Sub()
-                                          Dim Dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible And f.GetType().Name = "DialogForm")
-                                          If Dialog Is Nothing Then Return
-                                          Answerer.Stop()
-                                          Answer(Dialog)
-                                      End Sub
-            Answerer.Start()
-            Act()
-        End Using
-    End Sub
-
     <Fact>
     Public Sub PrintedSummaryReachesThePrinterAndSavedSchematicHoldsTheSchematic()
         Dim Main = OpenMain()
@@ -52,11 +38,7 @@ Public Class PrintTests
             Dim Schematic = Main.MdiChildren.OfType(Of CycleOutFrm0).Single()
             Dim Picture As String = Path.Combine(Path.GetTempPath(), "Test schematic.png")
             File.Delete(Picture)
-            Dim Field = Function(Name As String) GetType(FileDialog).GetField(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Schematic.SaveFileDialog1)
-            Answering(Sub() Schematic.SaveImageBut.PerformClick(), Sub(Dialog)
-                                                                       CType(Field("fileNameComboBox"), ComboBox).Text = Picture
-                                                                       CType(Field("openSaveButton"), Button).PerformClick()
-                                                                   End Sub)
+            Answering(Sub() Schematic.SaveImageBut.PerformClick(), Sub(Dialog) SaveAs(Schematic.SaveFileDialog1, Picture))
             Using Saved As New Bitmap(Picture)
                 Dim Colours As New HashSet(Of Integer)
                 For x As Integer = 0 To Saved.Width - 1 Step 3

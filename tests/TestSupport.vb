@@ -42,6 +42,27 @@ Friend Module TestSupport
         Return Texts
     End Function
 
+    ''' <summary>Runs Act while the common dialog it opens (Mono's DialogForm) is answered by Answer.</summary>
+    Friend Sub Answering(ByVal Act As Action, ByVal Answer As Action(Of Form))
+        Using Answerer As New Timer With {.Interval = 100}
+            AddHandler Answerer.Tick, Sub()
+                                          Dim Dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible And f.GetType().Name = "DialogForm")
+                                          If Dialog Is Nothing Then Return
+                                          Answerer.Stop()
+                                          Answer(Dialog)
+                                      End Sub
+            Answerer.Start()
+            Act()
+        End Using
+    End Sub
+
+    ''' <summary>Names the file in an open Mono file dialog and presses its Save (or Open) button.</summary>
+    Friend Sub SaveAs(ByVal Dialog As FileDialog, ByVal Name As String)
+        Dim Fields = GetType(FileDialog)
+        CType(Fields.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog), ComboBox).Text = Name
+        CType(Fields.GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog), Button).PerformClick()
+    End Sub
+
     ''' <summary>Lets the form's pending events (Load, Shown, timers) run.</summary>
     Friend Sub Pump()
         For i As Integer = 1 To 5

@@ -14,17 +14,8 @@ Public Class UseFaultTests
         Try
             RunAndWait(Main)
             Assert.NotEmpty(Main.MdiChildren.OfType(Of SummaryResults))
-            Dim Field = Function(Name As String) GetType(FileDialog).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Main.OpenFileDialog1)
-            Using Answerer As New Timer With {.Interval = 100}
-                AddHandler Answerer.Tick, Sub()
-                                              If Not CType(Field("openSaveButton"), Button).Visible Then Return
-                                              Answerer.Stop()
-                                              CType(Field("fileNameComboBox"), ComboBox).Text = Path.Combine(ExamplesFolder, "SingleStage_R134a.xml")
-                                              CType(Field("openSaveButton"), Button).PerformClick()
-                                          End Sub
-                Answerer.Start()
-                Assert.Empty(WithMessages(Sub() Main.OpenToolStripMenuItem.PerformClick()))
-            End Using
+            Assert.Empty(WithMessages(Sub() Answering(Sub() Main.OpenToolStripMenuItem.PerformClick(),
+                                                      Sub(Dialog) SaveAs(Main.OpenFileDialog1, Path.Combine(ExamplesFolder, "SingleStage_R134a.xml")))))
             Pump()
             Assert.Equal("R134a", Analysis(Main).REfNameLBL.Text)
         Finally
