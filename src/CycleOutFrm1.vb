@@ -8,6 +8,7 @@ Imports System.Drawing.Printing
 Public Class CycleOutFrm1
     Friend FormCalling As FormMain
     Friend CyclePointFromDllDSLocal As DataSet 'holds the information on the single stage cycle
+    Dim BitmapToPrint As Bitmap
     Dim FlagParameterActivated As String
     Dim FlagFileDialog As Boolean 'To check if the dialog was canceled
     Dim FlagBipmapProblem As Boolean
@@ -201,6 +202,8 @@ Public Class CycleOutFrm1
 
     Friend Sub PrintBut_Click(sender As Object, e As EventArgs) Handles PrintBut.Click
         Try
+            ' The picture is taken before the print dialog and the print-progress box cover the window.
+            BitmapToPrint = GetBitmapScreenShot()
             PrintDialog1.UseEXDialog = True
             If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 PrintDoc.DefaultPageSettings.Margins.Top = 50
@@ -223,7 +226,7 @@ Public Class CycleOutFrm1
 
     Private Sub PrintDoc_PrintPage(sender As Object, _
    e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDoc.PrintPage
-        Dim b As Bitmap = GetBitmapScreenShot()
+        Dim b As Bitmap = BitmapToPrint
         Dim x As Integer
         Dim y As Integer
         ' Dividing by 2.5 instead of 2 puts the image left of center. For example, a 750-wide

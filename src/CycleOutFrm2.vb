@@ -1,6 +1,7 @@
 Public Class CycleOutFrm2
     Friend FormCalling As FormMain
     Friend CyclePointFromDllDSLocal As DataSet
+    Private BitmapToPrint As Bitmap
     Private FlagParameterActivated As String '   the flag for temperature, pressure and other constats that will be shown
     Private FlagFileDialog As Boolean = False 'this flag is used to establish whether user has clicked save then continue to save or cancel to not save file
     Private FlagBipmapProblem As Boolean = False  ' - use this flag to check if there was a problem with memory stream 
@@ -228,6 +229,8 @@ Public Class CycleOutFrm2
 
     Friend Sub PrintBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintBut.Click
         Try
+            ' The picture is taken before the print dialog and the print-progress box cover the window.
+            BitmapToPrint = GetBitmapScreenShot()
 
 
             PrintDialog1.UseEXDialog = True
@@ -259,7 +262,7 @@ Public Class CycleOutFrm2
     End Sub
 
     Private Sub PrintDoc_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDoc.PrintPage
-        Dim ServingBipmap As Bitmap = GetBitmapScreenShot()
+        Dim ServingBipmap As Bitmap = BitmapToPrint
 
 
         Dim IFrom_left, IFrom_top As Integer

@@ -5,6 +5,7 @@ Public Class CycleOutFrm3
     Friend FormCalling As FormMain
 
     Friend CyclePointFromDllDSLocal As DataSet
+    Private BitmapToPrint As Bitmap
     Private FlagParameterActivated As String
     Private FlagFileDialog As Boolean
     Private FlagBipmapProblem As Boolean
@@ -207,6 +208,8 @@ Public Class CycleOutFrm3
 
     Friend Sub PrintBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintBut.Click
         Try
+            ' The picture is taken before the print dialog and the print-progress box cover the window.
+            BitmapToPrint = GetBitmapScreenShot()
             PrintDialog1.UseEXDialog = True
 
             If (PrintDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
@@ -235,7 +238,7 @@ Public Class CycleOutFrm3
 
     Private Sub PrintDoc_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDoc.PrintPage
 
-        Dim bmp As Bitmap = GetBitmapScreenShot()
+        Dim bmp As Bitmap = BitmapToPrint
 
         ' This is the free width divided by 2.5, not 2, so the image sits left of centre. For
         ' example, margin bounds 50..800 and a 650-wide image give 40 + 50 = 90, where centring

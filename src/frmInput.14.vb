@@ -97,6 +97,7 @@ Partial Public Class frmInput
             ElseIf IsOutOfRange(ValueToCheck) Then
                 Me.tabMain.SelectedIndex = 2
                 Box.Focus()
+                FlagContolsOk = False
             End If
         Catch ex As System.InvalidCastException
             MsgBox("Please insert a numerical value")

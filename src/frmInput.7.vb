@@ -430,10 +430,12 @@ Partial Public Class frmInput
                 FlagContolsOk = False
             ElseIf FlagLetTabPageChange = False Then
                 FlagLetTabPageChange = myConv > 0 And myConv <= 1
+                If Not FlagLetTabPageChange Then FlagContolsOk = False
                 Me.txtMiscEff.Focus()
-            ElseIf myConv <= 0 Then
+            ElseIf myConv <= 0 Or myConv > 1 Then
                 Me.tabMain.SelectedIndex = 1
                 Me.txtMiscEff.Focus()
+                FlagContolsOk = False
             End If
 
         Catch ex As System.InvalidCastException
@@ -460,6 +462,7 @@ Partial Public Class frmInput
             ElseIf myConv <= 0 Then
                 Me.tabMain.SelectedIndex = 1
                 Me.TextIntermediatePressure.Focus()
+                FlagContolsOk = False
             End If
 
         Catch ex As System.InvalidCastException
@@ -484,6 +487,7 @@ Partial Public Class frmInput
             ElseIf myConv <= 0 Then
                 Me.tabMain.SelectedIndex = 1
                 Me.TextIntermediatePressureHighStage.Focus()
+                FlagContolsOk = False
             End If
 
         Catch ex As System.InvalidCastException
@@ -512,6 +516,7 @@ Partial Public Class frmInput
             ElseIf myConv <= 0 Then
                 Me.tabMain.SelectedIndex = 1
                 Me.TextIntermediatePressureLowStage.Focus()
+                FlagContolsOk = False
             End If
 
         Catch ex As System.InvalidCastException
@@ -542,6 +547,7 @@ Partial Public Class frmInput
             ElseIf CDbl(DataSetUnit.Tables("Temperature").Rows(0).Item(txtCondHTFinRef.Name)) <= 0 Then
                 Me.tabMain.SelectedIndex = 2
                 Me.txtCondHTFinRef.Focus()
+                FlagContolsOk = False
             End If
         Catch ex As System.InvalidCastException
             MsgBox("Please insert a numerical value")
@@ -571,6 +577,7 @@ Partial Public Class frmInput
             ElseIf CDbl(DataSetUnit.Tables("Temperature").Rows(0).Item(txtCondHTFoutRef.Name)) <= 0 Then
                 Me.tabMain.SelectedIndex = 2
                 Me.txtCondHTFoutRef.Focus()
+                FlagContolsOk = False
             End If
         Catch ex As System.InvalidCastException
             MsgBox("Please insert a numerical value")
@@ -606,6 +613,7 @@ Partial Public Class frmInput
             ElseIf myConv <= 0 Then
                 Me.tabMain.SelectedIndex = 2
                 Me.txtCondUARef.Focus()
+                FlagContolsOk = False
             End If
         Catch ex As System.InvalidCastException
             MsgBox("Please insert a numerical value")

@@ -108,7 +108,7 @@ Public Class InputTests
     End Sub
 
     <Fact>
-    Public Sub BadEffectivenessHoldsTheTabUntilCorrected()
+    Public Sub RefusedValuesHoldTheirTabAndNeverRun()
         Dim Main As FormMain = Nothing
         Dim Input = OpenAnalysis(Main, False)
         Input.tabMain.SelectedIndex = 1
@@ -129,8 +129,20 @@ Public Class InputTests
                                                           End Sub)
         Assert.Equal({"The liquid line/suction line heat exchanger effectiveness must be between 0 and 1 inclusive."}, Click("1.5"))
         Assert.Equal(1, Input.tabMain.SelectedIndex)
+        ' Start checks the boxes again: a refused value runs nothing, and its tab and box are shown.
+        Dim Refused = Sub(Refuser As TextBox, Tab As Integer)
+                          RunAndWait(Main)
+                          Assert.Empty(Main.MdiChildren.OfType(Of SummaryResults))
+                          Assert.Equal(Tab, Input.tabMain.SelectedIndex)
+                          Assert.Same(Refuser, Input.ActiveControl)
+                      End Sub
+        Refused(Input.txtMiscEff, 1)
         Assert.Empty(Click("0.80"))
         Assert.Equal(2, Input.tabMain.SelectedIndex)
+        ' The same when the box was left for another tab.
+        Enter(Input, Input.txtCondSubRef, "-1")
+        WithMessages(Sub() Input.tabMain.SelectedIndex = 0)
+        Refused(Input.txtCondSubRef, 2)
         CloseMain(Main)
     End Sub
 

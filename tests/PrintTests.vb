@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Job 8 (printing) through the PDF printer that stands in for a printer (README): the summary's Print
-''' reaches the printer with its text, and the schematic's picture, which Copy, Save as Image and Print
+''' reaches the printer with its text, every page at one scale, and the schematic's picture, which Copy, Save as Image and Print
 ''' share, holds the schematic.
 ''' </summary>
 Public Class PrintTests
@@ -9,6 +9,8 @@ Public Class PrintTests
     Public Sub PrintedSummaryReachesThePrinterAndSavedSchematicHoldsTheSchematic()
         Dim Main = OpenMain()
         Try
+            ' The three-stage summary fills two pages.
+            OpenCase(Main, Path.Combine(ExamplesFolder, "ThreeStageEconomizer_R134a.xml"))
             RunAndWait(Main)
             ' cups-pdf writes into PDF in the home of the printing user's account, not $HOME.
             Dim Folder = Path.Combine(File.ReadLines("/etc/passwd").Select(Function(l) l.Split(":"c)).First(Function(f) f(0) = Environment.UserName)(5), "PDF")
@@ -31,11 +33,20 @@ Public Class PrintTests
                 Next
             Loop
             Assert.NotNull(Printed)
+            ' Every page at the scale of the first: the words' median height on each page, from pdftotext.
+            Dim Heights As New List(Of Double)
+            Using Reader = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-bbox """ & Printed & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                For Each Page As String In Reader.StandardOutput.ReadToEnd().Split({"<page "}, StringSplitOptions.None).Skip(1)
+                    Dim Words = Text.RegularExpressions.Regex.Matches(Page, "yMin=""([\d.]+)"" xMax=""[\d.]+"" yMax=""([\d.]+)""").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) Double.Parse(m.Groups(2).Value, Globalization.CultureInfo.InvariantCulture) - Double.Parse(m.Groups(1).Value, Globalization.CultureInfo.InvariantCulture)).OrderBy(Function(h) h).ToList()
+                    Heights.Add(Words(Words.Count \ 2))
+                Next
+            End Using
+            Assert.True(Heights.Count > 1 AndAlso Heights.All(Function(h) Math.Abs(h - Heights(0)) < 0.05 * Heights(0)), String.Join(", ", Heights))
             File.Delete(Printed)
 
             Main.Schematic_But.PerformClick()
             Pump()
-            Dim Schematic = Main.MdiChildren.OfType(Of CycleOutFrm0).Single()
+            Dim Schematic = Main.MdiChildren.OfType(Of CycleOutFrm3).Single()
             Dim Picture As String = Path.Combine(Path.GetTempPath(), "Test schematic.png")
             File.Delete(Picture)
             Answering(Sub() Schematic.SaveImageBut.PerformClick(), Sub(Dialog) SaveAs(Schematic.SaveFileDialog1, Picture))

@@ -30,13 +30,6 @@ Public Class RunTests
         Return Double.Parse(Line.Substring(Line.IndexOf(Label) + Label.Length).Split({" "c}, StringSplitOptions.RemoveEmptyEntries).First(), Globalization.CultureInfo.InvariantCulture)
     End Function
 
-    ''' <summary>Opens a case file as File > Open does once its dialog is confirmed.</summary>
-    Private Shared Sub OpenCase(ByVal Main As FormMain, ByVal FileName As String)
-        Main.OpenFileDialog1.FileName = FileName
-        WithMessages(Sub() GetType(FormMain).GetMethod("OpenFileDialog1_FileOk", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {Main.OpenFileDialog1, New ComponentModel.CancelEventArgs}))
-        Pump()
-    End Sub
-
     ''' <summary>Picks the predefined mixture Name for the analysis through its dialog, as a user does.</summary>
     Private Shared Sub ChooseMixture(ByVal Input As frmInput, ByVal Name As String)
         Using Picker As New Timer With {.Interval = 100}

@@ -84,6 +84,13 @@ Friend Module TestSupport
         Return Main
     End Function
 
+    ''' <summary>Opens a case file as File > Open does once its dialog is confirmed.</summary>
+    Friend Sub OpenCase(ByVal Main As FormMain, ByVal FileName As String)
+        Main.OpenFileDialog1.FileName = FileName
+        WithMessages(Sub() GetType(FormMain).GetMethod("OpenFileDialog1_FileOk", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {Main.OpenFileDialog1, New ComponentModel.CancelEventArgs}))
+        Pump()
+    End Sub
+
     ''' <summary>
     ''' Clicks Run and pumps until the worker has finished; returns the message texts. With Quit, Quit is
     ''' clicked once the worker's CallDllFortran hands the case to the engine (it makes the user folder the
