@@ -1,9 +1,16 @@
 ''' <summary>
 ''' Job 8 (printing) through the PDF printer that stands in for a printer (README): the summary's Print
-''' reaches the printer with its text, every page at one scale, and the schematic's picture, which Copy, Save as Image and Print
-''' share, holds the schematic.
+''' reaches the printer with its text, every page at one scale, and the schematic's picture, which
+''' Copy, Save as Image and Print share, holds the schematic.
 ''' </summary>
 Public Class PrintTests
+
+    ''' <summary>The text of the PDF File as pdftotext gives it with Format (-raw, -bbox).</summary>
+    Private Shared Function PdfToText(ByVal Format As String, ByVal File As String) As String
+        Using Reader = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", Format & " """ & File & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Return Reader.StandardOutput.ReadToEnd()
+        End Using
+    End Function
 
     <Fact>
     Public Sub PrintedSummaryReachesThePrinterAndSavedSchematicHoldsTheSchematic()
@@ -26,21 +33,17 @@ Public Class PrintTests
                 Threading.Thread.Sleep(500)
                 If Not Directory.Exists(Folder) Then Continue Do
                 For Each Pdf In New DirectoryInfo(Folder).GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= Since)
-                    Using Reader = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-raw """ & Pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                        Dim Text = Reader.StandardOutput.ReadToEnd()
-                        If Ends.All(Function(l) Text.Contains(l)) Then Printed = Pdf.FullName
-                    End Using
+                    Dim Text = PdfToText("-raw", Pdf.FullName)
+                    If Ends.All(Function(l) Text.Contains(l)) Then Printed = Pdf.FullName
                 Next
             Loop
             Assert.NotNull(Printed)
             ' Every page at the scale of the first: the words' median height on each page, from pdftotext.
             Dim Heights As New List(Of Double)
-            Using Reader = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-bbox """ & Printed & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                For Each Page As String In Reader.StandardOutput.ReadToEnd().Split({"<page "}, StringSplitOptions.None).Skip(1)
-                    Dim Words = Text.RegularExpressions.Regex.Matches(Page, "yMin=""([\d.]+)"" xMax=""[\d.]+"" yMax=""([\d.]+)""").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) Double.Parse(m.Groups(2).Value, Globalization.CultureInfo.InvariantCulture) - Double.Parse(m.Groups(1).Value, Globalization.CultureInfo.InvariantCulture)).OrderBy(Function(h) h).ToList()
-                    Heights.Add(Words(Words.Count \ 2))
-                Next
-            End Using
+            For Each Page As String In PdfToText("-bbox", Printed).Split({"<page "}, StringSplitOptions.None).Skip(1)
+                Dim Words = Text.RegularExpressions.Regex.Matches(Page, "yMin=""([\d.]+)"" xMax=""[\d.]+"" yMax=""([\d.]+)""").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) Double.Parse(m.Groups(2).Value, Globalization.CultureInfo.InvariantCulture) - Double.Parse(m.Groups(1).Value, Globalization.CultureInfo.InvariantCulture)).OrderBy(Function(h) h).ToList()
+                Heights.Add(Words(Words.Count \ 2))
+            Next
             Assert.True(Heights.Count > 1 AndAlso Heights.All(Function(h) Math.Abs(h - Heights(0)) < 0.05 * Heights(0)), String.Join(", ", Heights))
             File.Delete(Printed)
 

@@ -92,7 +92,7 @@ Public Class UseFaultTests
     Public Sub TranscriticalCaseShowsTheGasCoolerOnTop()
         Dim Main = OpenMain()
         Try
-            WithMessages(Sub() GetType(FormMain).GetMethod("OpenAnExistingFile", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {Path.Combine(ExamplesFolder, "Transcritical_R744.xml")}))
+            OpenCase(Main, Path.Combine(ExamplesFolder, "Transcritical_R744.xml"))
             Dim Input = Analysis(Main)
             Input.tabMain.SelectedIndex = 2
             Pump()
