@@ -17,7 +17,7 @@ for try in 1 2; do
     MONO_IOMAP=all timeout -s KILL 300 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test --no-build tests/CYCLEDHX.Tests.vbproj "$@" 2>&1 | tee "$log"
   rc=${PIPESTATUS[0]}
   set -e
-  if [ "$rc" -ne 124 ] && [ "$rc" -ne 137 ] && ! grep -q "Test host process crashed" "$log"; then exit "$rc"; fi
+  if [ "$rc" -ne 137 ] && ! grep -q "Test host process crashed" "$log"; then exit "$rc"; fi
   echo "test.sh: the test host crashed or hung (run $try of 2, exit code $rc)"
 done
 exit "$rc"
