@@ -108,12 +108,7 @@ Public Class LineSizingResults
     ''' so a page ends after every 64th index.
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDoc.PrintPage
-        ' Laid out in points, scaled from hundredths of an inch: Mono's printer graphics draw text
-        ' in points whatever the page unit, and text and lines now meet. Mono keeps the transform
-        ' from page to page, so it is reset before each page is scaled.
-        e.Graphics.PageUnit = GraphicsUnit.Point
-        e.Graphics.ResetTransform()
-        e.Graphics.ScaleTransform(0.72F, 0.72F)
+        SetPrinterPageInHundredths(e.Graphics)
         ' The line-spacing
         Dim LineSpacingTextBox As Integer = ResultText.Font.Height
         Dim MarginPrintX As Integer

@@ -54,4 +54,15 @@ Public Module Methods
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Lays out a printed page in points, scaled from hundredths of an inch: Mono's printer graphics
+    ''' draw text in points whatever the page unit, and text and lines now meet. Mono keeps the
+    ''' transform from page to page, so it is reset before each page is scaled.
+    ''' </summary>
+    Public Sub SetPrinterPageInHundredths(ByVal Page As Graphics)
+        Page.PageUnit = GraphicsUnit.Point
+        Page.ResetTransform()
+        Page.ScaleTransform(0.72F, 0.72F)
+    End Sub
+
 End Module

@@ -120,12 +120,7 @@ Public Class SummaryResults
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDoc.PrintPage
 
-        ' Laid out in points, scaled from hundredths of an inch: Mono's printer graphics draw text
-        ' in points whatever the page unit, and text and lines now meet. Mono keeps the transform
-        ' from page to page, so it is reset before each page is scaled.
-        e.Graphics.PageUnit = GraphicsUnit.Point
-        e.Graphics.ResetTransform()
-        e.Graphics.ScaleTransform(0.72F, 0.72F)
+        SetPrinterPageInHundredths(e.Graphics)
         'Define a pointer to calculate the font height
         Dim MeasurePointer As Integer = ResultText.Font.Height
 
