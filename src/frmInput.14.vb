@@ -51,10 +51,11 @@ Partial Public Class frmInput
     ''' <summary>
     ''' Holds the current tab while FlagLetTabPageChange is False, that is between
     ''' txtMiscEff_Leave's message about a bad effectiveness and a leave with the value in range,
-    ''' unless the box is disabled (no LLSL-HX), as it then takes no part in the run.
+    ''' unless the box is disabled (no LLSL-HX) or hidden (a two- or three-stage cycle), as it then
+    ''' takes no part in the run.
     ''' </summary>
     Private Sub tabMain_Selecting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles tabMain.Selecting
-        If Not FlagLetTabPageChange And txtMiscEff.Enabled Then
+        If Not FlagLetTabPageChange And txtMiscEff.Enabled And txtMiscEff.Visible Then
             e.Cancel = True
             ' Under Mono the click on the tab keeps the mouse captured while the box's message is
             ' shown, and the next click would go to the tab strip.

@@ -137,22 +137,27 @@ Public Class InputTests
                           Assert.Same(Refuser, Input.ActiveControl)
                       End Sub
         Refused(Input.txtMiscEff, 1)
-        ' With no LLSL-HX the disabled box holds no tab; choosing one again holds it as before.
+        ' With no LLSL-HX (the box disabled) or a two- or three-stage cycle (the box hidden) the box
+        ' holds no tab; a single stage with an LLSL-HX again holds it as before.
         Dim SelectTab = Sub(Tab As Integer)
                             Input.tabMain.SelectedIndex = Tab
                             Pump()
                         End Sub
-        Assert.Empty(WithMessages(Sub()
-                                      Input.opt3EconOptimize_0.Checked = True
-                                      SelectTab(2)
-                                  End Sub))
-        Assert.Equal(2, Input.tabMain.SelectedIndex)
-        Assert.Empty(WithMessages(Sub()
-                                      SelectTab(1)
-                                      Input.opt3EconOptimize_1.Checked = True
-                                      SelectTab(2)
-                                  End Sub))
-        Assert.Equal(1, Input.tabMain.SelectedIndex)
+        Dim Released = Sub(Away As RadioButton, Back As RadioButton)
+                           Assert.Empty(WithMessages(Sub()
+                                                         Away.Checked = True
+                                                         SelectTab(2)
+                                                     End Sub))
+                           Assert.Equal(2, Input.tabMain.SelectedIndex)
+                           Assert.Empty(WithMessages(Sub()
+                                                         SelectTab(1)
+                                                         Back.Checked = True
+                                                         SelectTab(2)
+                                                     End Sub))
+                           Assert.Equal(1, Input.tabMain.SelectedIndex)
+                       End Sub
+        Released(Input.opt3EconOptimize_0, Input.opt3EconOptimize_1)
+        Released(Input.optCycleType_2, Input.optCycleType_0)
         Assert.Empty(Click("0.80"))
         Assert.Equal(2, Input.tabMain.SelectedIndex)
         ' The same when the box was left for another tab.
