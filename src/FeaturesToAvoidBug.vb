@@ -144,6 +144,12 @@ Public Class BordConditionClass
                 VarDataSet.ReadXml(UserApplicationFolder & "\StartupPreferences.xml")
             Catch ex As Exception
                 MsgBox("Problem encountered reading the file StartupPreferences.xml")
+                DislayOpeningWindow = False
+                FileLoad = 2
+                var_Unit = "SI with K"
+                RefState = 0
+                InputTypeEvCondSat = 1
+                Exit Sub
             End Try
             ' Only the first row of Startup and of Preferences is read, so both tables must hold
             ' at least one row.

@@ -183,6 +183,20 @@ Public Class MainWindowTests
             Assert.Equal(0, Children)
             Assert.Equal("I-P Inch-Pund/1/ASH", Conditions)
             Assert.False(Opening.Visible)
+
+            ' A startup file that can't be read is reported, and the start goes on with the default
+            ' preferences.
+            File.WriteAllText(Path.Combine(UserApplicationFolder, "StartupPreferences.xml"), "?")
+            Opening = New FormOpening : Children = -1
+            DataTableVersion.Reset()
+            DataTableUnits.Reset()
+            Dim Texts = WithMessages(Sub() WithDialog(Of FormMain)(Sub() Opening.Show(), Sub(NextMain)
+                                                                                              Children = NextMain.MdiChildren.Length
+                                                                                              NextMain.Close()
+                                                                                          End Sub))
+            Assert.Equal("Problem encountered reading the file StartupPreferences.xml", Texts(0))
+            Assert.Equal(0, Children)
+            Assert.Equal("SI with K/1/DEF", BordConditionPreferences.Unit & "/" & BordConditionPreferences.InputTypeEvCondSat & "/" & BordConditionPreferences.RefStateString)
         Finally
             BordConditionPreferences = Saved
             BordConditionPreferences.WriteStartupPreferencesFile()
