@@ -21,22 +21,23 @@ Public Class FormAbout
     ' this function aligns the text of the title Cycle_D to the left
     Private Sub drawTheTextOnTheLeft()
         Try
-            Dim gReference As System.Drawing.Graphics = Me.CreateGraphics()
-            Dim coveredWidth As Double, stringToAdd As String, addedWidth As Double, backward As Double
-            ' Target padding is the form width over 1.32 less half the title width, e.g. Width 740
-            ' and a title 80 wide give 560.6 - 40 = 520.6.
-            coveredWidth = (Me.Width / 1.32) - (gReference.MeasureString(Me.Text.Trim(), Me.Font).Width / 2.0F)
-            backward = gReference.MeasureString(" ", Me.Font).Width
-            stringToAdd = " "
-            addedWidth = 0.0
-            ' Runs at least once, so two spaces are always appended even when the target is zero
-            ' or negative.
-            Do
-                stringToAdd = stringToAdd & " "
-                addedWidth = addedWidth + backward
-            Loop While (addedWidth + backward) < coveredWidth
-            ' Trimming first stops padding from piling up if this runs again.
-            Text = Text.Trim() & stringToAdd
+            Using gReference As System.Drawing.Graphics = Me.CreateGraphics()
+                Dim coveredWidth As Double, stringToAdd As String, addedWidth As Double, backward As Double
+                ' Target padding is the form width over 1.32 less half the title width, e.g. Width 740
+                ' and a title 80 wide give 560.6 - 40 = 520.6.
+                coveredWidth = (Me.Width / 1.32) - (gReference.MeasureString(Me.Text.Trim(), Me.Font).Width / 2.0F)
+                backward = gReference.MeasureString(" ", Me.Font).Width
+                stringToAdd = " "
+                addedWidth = 0.0
+                ' Runs at least once, so two spaces are always appended even when the target is zero
+                ' or negative.
+                Do
+                    stringToAdd = stringToAdd & " "
+                    addedWidth = addedWidth + backward
+                Loop While (addedWidth + backward) < coveredWidth
+                ' Trimming first stops padding from piling up if this runs again.
+                Text = Text.Trim() & stringToAdd
+            End Using
         Catch ef As ObjectDisposedException
         End Try
     End Sub
@@ -58,6 +59,7 @@ Public Class FormAbout
         Dim myPen As New Pen(Color.Red, 4)
         Dim rectangleOuter As Rectangle = New Rectangle(1, 1, InfoLBL.Width - 2, InfoLBL.Height - 2)
         picG.DrawRectangle(myPen, rectangleOuter)
+        myPen.Dispose()
     End Sub
 
     Private Sub userGuideRTXT_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkClickedEventArgs) Handles userGuideRTXT.LinkClicked
