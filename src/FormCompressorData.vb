@@ -29,9 +29,11 @@ Public Class FormCompressorData
     Private OptionCorrelation As Integer
 
     ''' <summary>
-    ''' Set True only by cmdOk_Click, after SaveCompressor returns.
+    ''' Set True only by cmdOk_Click, after SaveCompressor has written the compressor.
     ''' </summary>
     Friend PushOk As Boolean = False
+
+    Private CompressorSaved As Boolean = False
 
     ''' <summary>
     ''' N3 gives three decimals with group separators; for example, 1234.5 shows as "1,234.500" in a
@@ -81,7 +83,11 @@ Public Class FormCompressorData
 
 
         'Load refrigerants
-        ListaFluidiDT = LoadRefrigerants(FlagRefrigerants).Copy
+        ListaFluidiDT = LoadRefrigerants(FlagRefrigerants)
+        If ListaFluidiDT Is Nothing Then
+            Me.Close()
+            Exit Sub
+        End If
         ListaFluidiDW = ListaFluidiDT.DefaultView
         ' The list is sorted by NameFluidoUser, shows NameFluidoCode, and returns IdFluido as
         ' SelectedValue.
@@ -257,7 +263,11 @@ Public Class FormCompressorData
         End If
 
         'Salvo
+        CompressorSaved = False
         SaveCompressor()
+        If Not CompressorSaved Then
+            Exit Sub
+        End If
         PushOk = True
 
         Me.Close()
@@ -373,6 +383,7 @@ Public Class FormCompressorData
 
         'Imposto l'INDEX_COMPRESSOR
         IndexCompressor = IdCompressor
+        CompressorSaved = True
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
@@ -724,7 +735,7 @@ Public Class FormCompressorData
                 If RIsFirstChar.Contains("R") Then
                     rowCreated("NameFluidoUser") = FileNameRefrigerant
                 Else
-                    rowCreated("NameFluidoUser") = RIsFirstChar
+                    rowCreated("NameFluidoUser") = NameCodeProperty
                 End If
 
                 rowCreated("NameFluidoFile") = File.Name

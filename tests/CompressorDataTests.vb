@@ -54,13 +54,13 @@ Public Class CompressorDataTests
     End Function
 
     ''' <summary>Creates a map named Name for Code through Create New; returns the messages.</summary>
-    Private Function CreateMap(ByVal Input As frmInput, ByVal Name As String, ByVal Code As String, Optional ByVal Answer As DialogResult = DialogResult.OK) As List(Of String)
+    Private Function CreateMap(ByVal Input As frmInput, ByVal Name As String, ByVal Code As String) As List(Of String)
         Using OnDialog(Sub(Dialog)
                            Fill(Dialog, Name)
                            ChooseRefrigerant(Dialog, Code)
                            Dialog.cmdOk.PerformClick()
                        End Sub)
-            Return WithMessages(Sub() Input.ButNewMap.PerformClick(), Answer)
+            Return WithMessages(Sub() Input.ButNewMap.PerformClick())
         End Using
     End Function
 
@@ -170,15 +170,25 @@ Public Class CompressorDataTests
         WithMessages(Sub() Main.Close())
     End Sub
 
-    ''' <summary>A new map under an existing name asks first; declining keeps the old map and the analysis's map and fluid.</summary>
+    ''' <summary>A new map under an existing name asks first; declining keeps the dialog open with its entries, the old map and the analysis's map and fluid.</summary>
     <Fact>
     Public Sub DeclinedOverwriteKeepsOldMapAndSelection()
         Dim Main As FormMain = Nothing
         Dim Input = OpenMaps(Main)
         CreateMap(Input, "Test kept map", "R32")
         Dim Before As String = ReadBase().GetXml()
-        Dim Texts = CreateMap(Input, "R134a-sample", "R410A", DialogResult.No)
+        Dim Texts As List(Of String) = Nothing, KeptOpen As Boolean
+        Using OnDialog(Sub(Dialog)
+                           Fill(Dialog, "R134a-sample")
+                           ChooseRefrigerant(Dialog, "R410A")
+                           Texts = WithMessages(Sub() Dialog.cmdOk.PerformClick(), DialogResult.No)
+                           KeptOpen = Dialog.Visible And Dialog.TextName.Text = "R134a-sample"
+                           Dialog.cmdCancel.PerformClick()
+                       End Sub)
+            Input.ButNewMap.PerformClick()
+        End Using
         Assert.Equal({"A compressor with the actual name already exists, would you overwrite it?"}, Texts)
+        Assert.True(KeptOpen)
         Assert.Equal(Before, ReadBase().GetXml())
         Assert.Equal("Test kept map", Input.cboCompMaps.Text)
         Assert.Equal("R32", Input.REfNameLBL.Text)
