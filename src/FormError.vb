@@ -52,6 +52,8 @@ Done:
             MsgBox("The file that you are trying to open cannot be load.")
         Catch ex As Exception
             MsgBox("An unknown error occurred. Please report it to support@simulation.example.")
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
 
     End Sub
@@ -62,6 +64,7 @@ Done:
 
     Friend Sub PrintBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintBut.Click
         Try
+            If ArrayLines Is Nothing Then Exit Sub
             PrintDialog1.UseEXDialog = True
 
             If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -110,7 +113,7 @@ Done:
             LinesCounter += 1
             ' The first line sits one font height below the top margin.
             e.Graphics.DrawString(ArrayLines(index), ErrorText.Font, Brushes.Black, LeftMargin, FontHeight * LinesCounter + TopMargin)
-            If index <> 0 And index Mod (MaxPrintableLinesOnPage - 3) = 0 Then
+            If index <> 0 And index Mod (MaxPrintableLinesOnPage - 3) = 0 And index < ArrayLines.Length - 1 Then
                 e.HasMorePages = True
                 IntStart = index + 1
                 Exit For
@@ -138,9 +141,9 @@ Done:
         SaveFileDialog1.Filter = "(*.txt)|*.txt"
         SaveFileDialog1.AddExtension = True
         SaveFileDialog1.OverwritePrompt = True
-        SaveFileDialog1.ShowDialog()
-
-        PathTextFile = System.IO.Directory.GetCurrentDirectory()
+        If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            PathTextFile = System.IO.Path.GetDirectoryName(SaveFileDialog1.FileName)
+        End If
 
     End Sub
 
@@ -172,7 +175,7 @@ Done:
                 PoitButton.Y = Me.DisplayRectangle.Bottom - DiffButtonBottom
                 ctrl.Location = PoitButton
             ElseIf TypeOf ctrl Is TextBox Then
-                Dim NewHeigth As Int32 = Me.DisplayRectangle.Height - DiffTextBotton
+                Dim NewHeigth As Int32 = Me.DisplayRectangle.Bottom - DiffTextBotton - ctrl.Top
                 ctrl.Height = NewHeigth
             End If
         Next
