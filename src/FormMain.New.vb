@@ -310,6 +310,7 @@ Partial Public Class FormMain
                     FrmNewAnalysis.BordConditionsLocalIstance.SaveFile(SaveFileDialog1.FileName)
                 Catch ex As Exception
                     MsgBox("An error occurred while saving the file")
+                    Continue For
                 End Try
 
                 ' Set The filePath
