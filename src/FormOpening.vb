@@ -24,19 +24,20 @@ Public Class FormOpening
 
     Private Sub drawTheTextOnTheLeft()
         Try
-            Dim g As Graphics = Me.CreateGraphics()
-            ' Pads the title with spaces until their width reaches Center; with Width 740, Center
-            ' is about 561 minus half the title width.
-            Dim Center As Double = Me.Width / 1.32 - g.MeasureString(Me.Text.Trim(), Me.Font).Width / 2
-            Dim SpaceW As Double = g.MeasureString(" ", Me.Font).Width
-            Dim Spaces As String = " "
-            Dim Temp As Double = 0.0
-            Do
-                Spaces &= " "
-                Temp += SpaceW
-            Loop While Temp + SpaceW < Center
-            ' Trimming first stops repeated calls from piling up spaces.
-            Me.Text = Me.Text.Trim() + Spaces
+            Using g As Graphics = Me.CreateGraphics()
+                ' Pads the title with spaces until their width reaches Center; with Width 740, Center
+                ' is about 561 minus half the title width.
+                Dim Center As Double = Me.Width / 1.32 - g.MeasureString(Me.Text.Trim(), Me.Font).Width / 2
+                Dim SpaceW As Double = g.MeasureString(" ", Me.Font).Width
+                Dim Spaces As String = " "
+                Dim Temp As Double = 0.0
+                Do
+                    Spaces &= " "
+                    Temp += SpaceW
+                Loop While Temp + SpaceW < Center
+                ' Trimming first stops repeated calls from piling up spaces.
+                Me.Text = Me.Text.Trim() + Spaces
+            End Using
         Catch ex As ObjectDisposedException
         End Try
     End Sub
@@ -53,9 +54,10 @@ Public Class FormOpening
 
     Private Sub Label1_Paint(sender As Object, e As PaintEventArgs) Handles InfoLBL.Paint
         Dim g As Graphics = e.Graphics
-        Dim myPen As New Pen(Color.Red, 4)
-        Dim frameRect As Rectangle = New Rectangle(1, 1, InfoLBL.Width - 2, InfoLBL.Height - 2)
-        g.DrawRectangle(myPen, frameRect)
+        Using myPen As New Pen(Color.Red, 4)
+            Dim frameRect As Rectangle = New Rectangle(1, 1, InfoLBL.Width - 2, InfoLBL.Height - 2)
+            g.DrawRectangle(myPen, frameRect)
+        End Using
     End Sub
 
 End Class
