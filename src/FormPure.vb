@@ -212,10 +212,10 @@ Public Class FormPure
         If Not String.IsNullOrEmpty(SelectedFluidName(2)) Then
 
             For Each rowDT As DataRow In DTFluidi.Rows
-                ' This is a substring match over rows in Id order, and the first hit wins. If
+                ' This is an exact file name match over rows in Id order, and the first hit wins. If
                 ' nothing matches, SelectedFluiIndex keeps its earlier value (0 by default, the
                 ' first fixed fluid).
-                If rowDT("NameFluidoFile").ToString.Contains(SelectedFluidName(2)) Then
+                If String.Equals(rowDT("NameFluidoFile").ToString, SelectedFluidName(2)) Then
                     SelectedFluiIndex = CInt(rowDT("IdFluido"))
                     Exit For
                 End If
