@@ -73,6 +73,7 @@ Public Class LineSizingResults
 
     Friend Sub PrintBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintBut.Click
         Try
+            If ArrayLines Is Nothing Then Exit Sub
             PrintDialog1.UseEXDialog = True
             If PrintDialog1.ShowDialog() = DialogResult.OK Then
                 'SET MARGIN
@@ -133,7 +134,7 @@ Public Class LineSizingResults
             e.Graphics.DrawString(ArrayLines(i), ResultText.Font, Brushes.Black, MarginPrintX, (LineSpacingTextBox * LineCounter) + MarginPrintY)
 
             ' Time to stop the page.
-            If i <> 0 And i Mod (NumbersLineOfPrintDoc - 3) = 0 Then
+            If i <> 0 And i Mod (NumbersLineOfPrintDoc - 3) = 0 And i < (ArrayLines.Length - 1) Then
                 ' Stop printing. Start printing again at this line on the next page.
                 e.HasMorePages = True
                 ' Resume on the next page with the line after the one that ended this page.
