@@ -200,8 +200,10 @@ Public Class ModifyGraph
         ' The swatch is a square of the item height minus 4, and the colour name starts 4 pixels
         ' past it.
         rect = New Rectangle(2, e.Bounds.Top + 2, e.Bounds.Height, e.Bounds.Height - 4)
-        e.Graphics.DrawRectangle(New Pen(Color.Black), rect)
-        e.Graphics.FillRectangle(New SolidBrush(CType(DataTableColor.Rows(e.Index)("Color"), Color)), rect)
+        e.Graphics.DrawRectangle(Pens.Black, rect)
+        Using swatchBrush As New SolidBrush(CType(DataTableColor.Rows(e.Index)("Color"), Color))
+            e.Graphics.FillRectangle(swatchBrush, rect)
+        End Using
         actualColor = CType(DataTableColor.Rows(e.Index)("Color"), Color)
         e.Graphics.DrawString(actualColor.Name, ColorSelectCmb.Font, Brushes.Black, New RectangleF(e.Bounds.X + rect.Width + 4, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height))
 
@@ -346,6 +348,10 @@ Public Class ModifyGraph
     Private Sub OkBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkBut.Click
         ' A box has refused its value (its message has been shown): nothing is taken.
         If Not FlagControlsOk Then Exit Sub
+        ' Enter (OK is the accept button) and Alt+O click without leaving the box being typed in,
+        ' so focus moves here first and that box's Leave check runs.
+        OkBut.Focus()
+        If Not FlagControlsOk Then Exit Sub
         'Updates the values on the x Axis 
         SaveAxisModifies()
 
@@ -363,6 +369,8 @@ Public Class ModifyGraph
     End Sub
 
     Private Sub ApplyBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyBut.Click
+        If Not FlagControlsOk Then Exit Sub
+        ApplyBut.Focus()
         If Not FlagControlsOk Then Exit Sub
         ' Set before saving, so Cancel restores the originals even if saving throws partway.
         FlagApplyPusched = True
@@ -410,7 +418,7 @@ Public Class ModifyGraph
 #End Region
 
 #Region "Boxcheck"
-    Private Sub XAxisMinTxt_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles XAxisMinTxt.MouseLeave
+    Private Sub XAxisMinTxt_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles XAxisMinTxt.Leave
         CheckTextBox(XAxisMinTxt)
     End Sub
 

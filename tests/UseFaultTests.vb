@@ -82,6 +82,14 @@ Public Class UseFaultTests
                              Editor.ApplyBut.PerformClick()
                          End Sub)
             Assert.Equal(500, Ts.Chart1.ChartAreas(0).AxisY.Maximum)
+            ' Enter clicks OK (the accept button) without leaving the box.
+            Texts = WithMessages(Sub()
+                                     Editor.XAxisMinTxt.Focus()
+                                     Editor.XAxisMinTxt.Text = "abc"
+                                     Editor.OkBut.PerformClick()
+                                 End Sub)
+            Assert.Equal({"Please insert a numerical value"}, Texts)
+            Assert.True(Editor.Visible)
         Finally
             WithMessages(Sub() Main.Close())
         End Try
