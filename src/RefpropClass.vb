@@ -6,7 +6,7 @@ Public Class RefpropClass
     ''' Fixed-size character buffers handed to the library; hrf holds the three-letter
     ''' reference-state code.
     ''' </summary>
-    Private hfld(999), herr(254), hfmix(254), val_hrf(2) As Char
+    Private hfld(9999), herr(254), hfmix(254), val_hrf(2) As Char
     Private val_ierr As Integer
     Private kq As Integer
     Private Const MaxComps As Integer = 20
@@ -192,11 +192,11 @@ Public Class RefpropClass
             If FluidMixFeature.nc = 2 Then
                 hfl = "fluids\" & FluidMixFeature.comp(0) & "|fluids\" & FluidMixFeature.comp(1) & "|"
             ElseIf FluidMixFeature.nc = 3 Then
-                hfl = "fluids\" & FluidMixFeature.comp(0) & "|fluids\" & FluidMixFeature.comp(1) & "|" & FluidMixFeature.comp(2) & "|"
+                hfl = "fluids\" & FluidMixFeature.comp(0) & "|fluids\" & FluidMixFeature.comp(1) & "|fluids\" & FluidMixFeature.comp(2) & "|"
             ElseIf FluidMixFeature.nc = 4 Then
-                hfl = "fluids\" & FluidMixFeature.comp(0) & "|fluids\" & FluidMixFeature.comp(1) & "|" & FluidMixFeature.comp(2) & "|" & FluidMixFeature.comp(3) & "|"
+                hfl = "fluids\" & FluidMixFeature.comp(0) & "|fluids\" & FluidMixFeature.comp(1) & "|fluids\" & FluidMixFeature.comp(2) & "|fluids\" & FluidMixFeature.comp(3) & "|"
             ElseIf FluidMixFeature.nc = 5 Then
-                hfl = "fluids\" & FluidMixFeature.comp(0) & "|fluids\" & FluidMixFeature.comp(1) & "|" & FluidMixFeature.comp(2) & "|" & FluidMixFeature.comp(3) & "|" & FluidMixFeature.comp(4) & "|"
+                hfl = "fluids\" & FluidMixFeature.comp(0) & "|fluids\" & FluidMixFeature.comp(1) & "|fluids\" & FluidMixFeature.comp(2) & "|fluids\" & FluidMixFeature.comp(3) & "|fluids\" & FluidMixFeature.comp(4) & "|"
             End If
 
             hmx = "fluids\hmx.bnc"
@@ -231,7 +231,7 @@ Public Class RefpropClass
             End If
 
             ' Must follow the setup call, since it works on the fluid just loaded.
-            Refrop9.SATSPLNdll(x(0), ierr, herr, 255)
+            Refrop9.SATSPLNdll(x(0), val_ierr, herr, 255)
             Refrop9.CRITPdll(x(0), val_tc, val_pc, val_dc, val_ierr, herr, 255)
             Refrop9.WMOLdll(x(0), val_Wm)
         Catch ex As Exception
@@ -253,9 +253,13 @@ Public Class RefpropClass
         ElseIf Bub_Dew = "Bub" Then
             Refrop9.SATTdll(val_t, x(0), 1, val_p, val_Dl, val_Dv, xliq(0), xvap(0), val_ierr, herr, 255)
         End If
-        ' h, s, Cv and Cp are evaluated at Dl for both choices; pCalc is discarded, so p keeps the
-        ' saturation pressure.
-        Refrop9.THERMdll(val_t, val_Dl, x(0), pCalc, e, val_h, val_s, val_Cv, val_Cp, w, hjt)
+        ' h, s, Cv and Cp are evaluated at Dv for the dew point and at Dl otherwise; pCalc is
+        ' discarded, so p keeps the saturation pressure.
+        If Bub_Dew = "Dew" Then
+            Refrop9.THERMdll(val_t, val_Dv, x(0), pCalc, e, val_h, val_s, val_Cv, val_Cp, w, hjt)
+        Else
+            Refrop9.THERMdll(val_t, val_Dl, x(0), pCalc, e, val_h, val_s, val_Cv, val_Cp, w, hjt)
+        End If
 
     End Sub
 
@@ -287,6 +291,6 @@ Public Class RefpropClass
         My.Computer.FileSystem.CurrentDirectory = val_FluidsFolder
         val_t = t
         val_p = p
-        Refrop9.TPFLSHdll(val_t, val_p, x(0), val_d, val_Dl, val_Dv, xliq(0), xvap(0), q, e, val_h, val_s, val_Cv, val_Cp, w, val_ierr, herr, 255)
+        Refrop9.TPFLSHdll(val_t, val_p, x(0), val_d, val_Dl, val_Dv, xliq(0), xvap(0), val_q, e, val_h, val_s, val_Cv, val_Cp, w, val_ierr, herr, 255)
     End Sub
 End Class

@@ -60,7 +60,7 @@ Namespace CYCLE_D_HX
         End Sub
 
         ''' <summary>
-        ''' Loads nc fluid files: hfld is "fluids\A|fluids\B|C|" (folders stripped; looked for in fluids\
+        ''' Loads nc fluid files: hfld is "fluids\A|fluids\B|" (folders stripped; looked for in fluids\
         ''' under the current directory, the program folder and the user folder) or a path. hfmix is not
         ''' used. hrf: DEF (IIR when the fluid has a saturated liquid at 0 °C, else NBP), NBP, ASH or IIR.
         ''' </summary>
