@@ -82,6 +82,7 @@ Public Class SummaryResults
     Friend Sub PrintBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintBut.Click
 
         Try
+            If ArrayLines Is Nothing Then Exit Sub
 
             'Determines if the dialog box is a standard one or the Extended Dialog (Vista, Windows 7) Print Dialogue Box
             PrintDialog1.UseEXDialog = True
