@@ -152,8 +152,8 @@ Partial Public Class frmInput
 
             ' The yes/no selection is saved before both buttons are cleared below. Saving it after
             ' the clear would always store False. Choice 2 restores it from these flags.
-            LastCircOptYesCond = optCondOptYesNo_0.Checked
-            LastCircOptYesEvap = optEvapOptYesNo_0.Checked
+            If optCondOptYesNo_0.Checked OrElse optCondOptYesNo_1.Checked Then LastCircOptYesCond = optCondOptYesNo_0.Checked
+            If optEvapOptYesNo_0.Checked OrElse optEvapOptYesNo_1.Checked Then LastCircOptYesEvap = optEvapOptYesNo_0.Checked
 
             ' With AutoCheck off, clicks cannot change these buttons, so both stay blank in this
             ' mode. Setting Checked from code still works.
@@ -255,8 +255,8 @@ Partial Public Class frmInput
             HeatTransferAreaGRP.Show()
             ' The selection is saved here too, so a later switch to choice 2 restores it even when
             ' coming from this mode.
-            LastCircOptYesCond = optCondOptYesNo_0.Checked
-            LastCircOptYesEvap = optEvapOptYesNo_0.Checked
+            If optCondOptYesNo_0.Checked OrElse optCondOptYesNo_1.Checked Then LastCircOptYesCond = optCondOptYesNo_0.Checked
+            If optEvapOptYesNo_0.Checked OrElse optEvapOptYesNo_1.Checked Then LastCircOptYesEvap = optEvapOptYesNo_0.Checked
 
             optCondOptYesNo_0.AutoCheck = False
             optCondOptYesNo_1.AutoCheck = False
