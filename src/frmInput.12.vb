@@ -609,13 +609,13 @@ Partial Public Class frmInput
             ' blnError tells whether ERREF.txt in UserApplicationFolder has any content, and it is
             ' set on both branches. If the file is absent, reading its length raises a
             ' file-not-found error, which On Error reports as error 53.
+            FlagMustControlPostDataFalse = True
+            FlagControlPostDataOk = False
             If My.Computer.FileSystem.GetFileInfo(UserApplicationFolder & "\ERREF.txt").Length = 0 Then
                 blnError = False
             Else
                 blnError = True
             End If
-            FlagMustControlPostDataFalse = True
-            FlagControlPostDataOk = False
 
         Else
             If My.Computer.FileSystem.GetFileInfo(UserApplicationFolder & "\ERREF.txt").Length = 0 Then
