@@ -108,6 +108,8 @@ Partial Public Class frmInput
 
         End If
 
+        pureForm.Dispose()
+
         'enable the form when finished showing
         Me.Enabled() = True
 
@@ -177,6 +179,8 @@ Partial Public Class frmInput
 
         End If
 
+        predefinedForm.Dispose()
+
         'enable the form when finished showing
         Me.Enabled() = True
 
@@ -235,6 +239,8 @@ Partial Public Class frmInput
             optCycleType_2.Enabled = False
 
         End If
+
+        defineForm.Dispose()
 
         'enable the form when finished showing
         Me.Enabled() = True
