@@ -25,7 +25,7 @@ Partial Public Class frmInput
         vertical_shift = fraSystemCooling2.Height - fraSystemCooling1.Height
         Point_FraSystemCoolingEfficiency = fraVaporLine.Location
         Point_frmAuxiliaryPower = frmAuxiliaryPower.Location
-        Point_FrameElecMotorComp1 = fraVaporLine.Location
+        Point_FrameElecMotorComp1 = FrameElecMotorComp1.Location
 
         ' Each branch changes both visibility and position, so the shown controls and the frame
         ' offsets always match the current mode.
@@ -215,6 +215,7 @@ Partial Public Class frmInput
                 CompAssignSecStageIsEfficiency_TwoStage = frmTmp2Stages.FirstCompressorSpecifyEff
             End If
             Me.Enabled = True
+            frmTmp2Stages.Dispose()
 
             SetElectricWasteFrame()
             frameComp0.Hide()
@@ -303,12 +304,13 @@ Partial Public Class frmInput
             If Not FlagRadingASavedFile Then
                 frmTmp3Stages.FlagChiamante = 2
                 frmTmp3Stages.ShowDialog()
+                ' Both per-stage flags are read only when the dialog was shown, so loaded values
+                ' are kept otherwise.
+                CompAssignSecStageIsEfficiency_1 = frmTmp3Stages.FirstCompressorSpecifyEff
+                CompAssignSecStageIsEfficiency_2 = frmTmp3Stages.SecondCompressorSpecifyEff
             End If
-            ' Both per-stage flags are read after the If block, so they are assigned whether or
-            ' not the dialog was shown.
-            CompAssignSecStageIsEfficiency_1 = frmTmp3Stages.FirstCompressorSpecifyEff
-            CompAssignSecStageIsEfficiency_2 = frmTmp3Stages.SecondCompressorSpecifyEff
             Me.Enabled = True
+            frmTmp3Stages.Dispose()
             FlagTranscritical = False
 
 
