@@ -118,7 +118,6 @@ Partial Public Class frmInput
                 FormatNumOfCircDisp = "{0:N1}"
                 FormatPowerDisp = "{0:N2}"
 
-                FormatLengthDisp = "{0:N2}"
                 FormatMassFluxDisp = "{0:N1}"
                 FormatThResDisp = "{0:N4}"
 
@@ -497,6 +496,7 @@ Partial Public Class frmInput
         cboCompMaps.SelectedValue = NewCompMap.IndexCompressor
         ' Fluid properties are taken from the map only when the dialog ended with OK.
         If NewCompMap.PushOk Then SetFluidPropertiesFormcompressor(NewCompMap.IndexCompressor)
+        NewCompMap.Dispose()
 
         Me.Enabled = True
 
@@ -517,6 +517,7 @@ Partial Public Class frmInput
         PopulateCompressorCombo()
         cboCompMaps.SelectedValue = NewCompMap.IndexCompressor
         If NewCompMap.PushOk Then SetFluidPropertiesFormcompressor(NewCompMap.IndexCompressor)
+        NewCompMap.Dispose()
 
         Me.Enabled = True
 
