@@ -36,7 +36,7 @@ Partial Public Class frmInput
                 DeleteConfirm = MsgBox("Are you sure you want to delete the compressor " & RefName & "?", MsgBoxStyle.YesNo) 'opens up the vb message box
                 ' 6 is the Yes result of MsgBox.
                 If DeleteConfirm = 6 Then
-                    Dim deleteIndex As DataRow = (fndRows(0).Row)
+                    Dim deleteIndex As DataRow = (rowView.Row)
                     dsEX.Tables("TbGeneral").Rows.Remove(deleteIndex)
                 Else
                     ' Answering No returns before WriteXml, so rows removed earlier in this loop
@@ -113,7 +113,9 @@ Partial Public Class frmInput
         Dim FF As GlobalModule.FluidFeatureSTR
         Dim FluidFeatureMixture() As GlobalModule.FluidFeatureSTR = Nothing
         Dim MixturePropSummary As GlobalModule.FluidFeatureSTR
-        dRtmp = FormCompressorData.LoadRefrigerants(IsREfpropAvailable).Copy
+        dRtmp = FormCompressorData.LoadRefrigerants(IsREfpropAvailable)
+        ' Nothing when the fluids or mixtures folder is missing (its message has been shown).
+        If dRtmp Is Nothing Then Exit Sub
         DvRef = dRtmp.DefaultView
         ' Single quotes are doubled so the name stays one RowFilter literal, e.g. a name O'X
         ' becomes 'O''X'.
