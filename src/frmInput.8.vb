@@ -322,6 +322,14 @@ Partial Public Class frmInput
                 If Not FlagContolsOk Then Exit Sub
 
             ElseIf optCycleType_3.Checked Then
+                If Not opt3EconOptimize_0.Checked And Not opt3EconOptimize_2.Checked Then
+                    tabMain.SelectedIndex = 2
+                    opt3EconOptimize_0.Focus()
+                    MsgBox("You must select optimization case.")
+                    FlagContolsOk = False
+                    Exit Sub
+                End If
+
                 If opt3EconOptimize_0.Checked Then
 
                     TextEconomizer1_Leave(Nothing, Nothing)
@@ -330,14 +338,6 @@ Partial Public Class frmInput
                     TextEconomizer2_Leave(Nothing, Nothing)
                     If Not FlagContolsOk Then Exit Sub
 
-
-                    If Not opt3EconOptimize_0.Checked And Not opt3EconOptimize_2.Checked Then
-                        tabMain.SelectedIndex = 2
-                        opt3EconOptimize_0.Focus()
-                        MsgBox("You must select optimization case.")
-                        FlagContolsOk = False
-                        Exit Sub
-                    End If
 
                     ' The low-stage pressure must be strictly below the high-stage pressure; equal
                     ' values are rejected. This message points to tab 1, not tab 2 like the
