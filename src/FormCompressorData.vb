@@ -330,8 +330,8 @@ Public Class FormCompressorData
 
         Else 'Rename or overwrite an existing compressor
 
-            ChioceSave = MsgBox("A compressor with the actual name already exists, would you overwrite it?", MsgBoxStyle.YesNo) '6=YES, 7=NO, 2=CANCEL
-            If ChioceSave = 6 Then
+            ChioceSave = MsgBox("A compressor with the actual name already exists, would you overwrite it?", MsgBoxStyle.YesNo)
+            If ChioceSave = MsgBoxResult.Yes Then
 
                 rowCompressor = DataRowViewSet(0).Row 'lavoro sul dato già caricato
 
@@ -354,7 +354,7 @@ Public Class FormCompressorData
                     row.Delete()
                 Next
 
-            ElseIf ChioceSave = 7 Or ChioceSave = 2 Then
+            ElseIf ChioceSave = MsgBoxResult.No Or ChioceSave = MsgBoxResult.Cancel Then
                 Exit Sub
             End If
         End If

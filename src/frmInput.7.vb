@@ -34,8 +34,7 @@ Partial Public Class frmInput
                 ' One confirmation is asked per matching row, so duplicate file names prompt more
                 ' than once.
                 DeleteConfirm = MsgBox("Are you sure you want to delete the compressor " & RefName & "?", MsgBoxStyle.YesNo) 'opens up the vb message box
-                ' 6 is the Yes result of MsgBox.
-                If DeleteConfirm = 6 Then
+                If DeleteConfirm = MsgBoxResult.Yes Then
                     Dim deleteIndex As DataRow = (rowView.Row)
                     dsEX.Tables("TbGeneral").Rows.Remove(deleteIndex)
                 Else
