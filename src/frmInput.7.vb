@@ -35,8 +35,7 @@ Partial Public Class frmInput
                 ' than once.
                 DeleteConfirm = MsgBox("Are you sure you want to delete the compressor " & RefName & "?", MsgBoxStyle.YesNo) 'opens up the vb message box
                 If DeleteConfirm = MsgBoxResult.Yes Then
-                    Dim deleteIndex As DataRow = (rowView.Row)
-                    dsEX.Tables("TbGeneral").Rows.Remove(deleteIndex)
+                    dsEX.Tables("TbGeneral").Rows.Remove(rowView.Row)
                 Else
                     ' Answering No returns before WriteXml, so rows removed earlier in this loop
                     ' are not saved to the file.
