@@ -1,4 +1,4 @@
-''' <summary>Faults of issue 7: each test fails on the first commit's code and passes once it is mended.</summary>
+''' <summary>Faults in the first commit's code: each test fails on it and passes once it is mended.</summary>
 Public Class FaultTests
 
     ''' <summary>Options &gt; Units reloads an open line-sizing window from the new unit's file.</summary>

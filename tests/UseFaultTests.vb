@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Faults that a user's job ran into under Mono (issues 13 and 15): each test fails without its mend.</summary>
+''' <summary>Faults that a user's job ran into under Mono: each test fails without its mend.</summary>
 Public Class UseFaultTests
 
     Private Shared Function Analysis(ByVal Main As FormMain) As frmInput
