@@ -46,11 +46,11 @@ Public Class LineSizingResults
 
             ResultsFromFile.Close()
 
-        Catch FileNotFoundExceptionvariable As FileNotFoundException
+        Catch FileNotFoundError As FileNotFoundException
             MsgBox("The file that you are trying to open has not been found.")
-        Catch ParseExceptionvariable As FileLoadException
+        Catch FileLoadError As FileLoadException
             MsgBox("The file that you are trying to open cannot be load.")
-        Catch NullReferenceExceptionvariable As FieldAccessException
+        Catch FieldAccessError As FieldAccessException
             MsgBox("The file that you are trying to open cannot be load.")
         Catch ex As Exception
             MsgBox("An unknown error occurred. Please report it to support@refrigeration-tools.example.")
@@ -86,10 +86,10 @@ Public Class LineSizingResults
                 ' to True.
                 PrintDoc.Print()
             End If
-        Catch NullReferenceExceptionvariable As FieldAccessException
+        Catch FieldAccessError As FieldAccessException
             MsgBox("The file is open.  Please close the file and try again or specify a different file name.")
             Me.Close()
-        Catch ParseExceptionvariable As SystemException
+        Catch OpenFileError As SystemException
             MsgBox("The file is open.  Please close the file and try again or specify a different file name.")
             Me.Close()
         Catch ex As Exception
@@ -177,10 +177,10 @@ Public Class LineSizingResults
             Using outfile As New StreamWriter(SaveFileDialog1.FileName)
                 outfile.Write(StringRed)
             End Using
-        Catch NullReferenceExceptionvariable As FieldAccessException
+        Catch FieldAccessError As FieldAccessException
             MsgBox("The file is open.  Please close the file and try again or specify a different file name.")
             Me.Close()
-        Catch genericExceptionErr As FileLoadException
+        Catch FileLoadError As FileLoadException
             MsgBox("The file is open.  Please close the file and try again or specify a different file name.")
             Me.Close()
         Catch ex As Exception
