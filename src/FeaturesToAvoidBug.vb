@@ -144,11 +144,7 @@ Public Class BordConditionClass
                 VarDataSet.ReadXml(UserApplicationFolder & "\StartupPreferences.xml")
             Catch ex As Exception
                 MsgBox("Problem encountered reading the file StartupPreferences.xml")
-                DislayOpeningWindow = False
-                FileLoad = 2
-                var_Unit = "SI with K"
-                RefState = 0
-                InputTypeEvCondSat = 1
+                SetDefaultPreferences()
                 Exit Sub
             End Try
             ' Only the first row of Startup and of Preferences is read, so both tables must hold
@@ -160,16 +156,23 @@ Public Class BordConditionClass
         Else
             MsgBox("The startup file does not exist, default preference will be applied." & vbCrLf &
                    "To change the default setting, select option \ default setting")
-            ' These defaults apply when no startup file exists. They are not written to disk here.
-            DislayOpeningWindow = False
-            FileLoad = 2
-            var_Unit = "SI with K"
-            RefState = 0
-            ' This goes through the property, so ChangeOptPressTemp is compared against the
-            ' previous input type.
-            InputTypeEvCondSat = 1
+            SetDefaultPreferences()
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' The defaults used when the startup file is missing or can't be read. They are not written
+    ''' to disk here.
+    ''' </summary>
+    Private Sub SetDefaultPreferences()
+        DislayOpeningWindow = False
+        FileLoad = 2
+        var_Unit = "SI with K"
+        RefState = 0
+        ' This goes through the property, so ChangeOptPressTemp is compared against the
+        ' previous input type.
+        InputTypeEvCondSat = 1
     End Sub
 
 

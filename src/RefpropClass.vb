@@ -255,11 +255,7 @@ Public Class RefpropClass
         End If
         ' h, s, Cv and Cp are evaluated at Dv for the dew point and at Dl otherwise; pCalc is
         ' discarded, so p keeps the saturation pressure.
-        If Bub_Dew = "Dew" Then
-            Refrop9.THERMdll(val_t, val_Dv, x(0), pCalc, e, val_h, val_s, val_Cv, val_Cp, w, hjt)
-        Else
-            Refrop9.THERMdll(val_t, val_Dl, x(0), pCalc, e, val_h, val_s, val_Cv, val_Cp, w, hjt)
-        End If
+        Refrop9.THERMdll(val_t, If(Bub_Dew = "Dew", val_Dv, val_Dl), x(0), pCalc, e, val_h, val_s, val_Cv, val_Cp, w, hjt)
 
     End Sub
 
