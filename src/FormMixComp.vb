@@ -277,11 +277,11 @@ err1:
         If MixtureFeature.nc = 2 Then
             sname = "fluids\" & MixtureFeature.comp(0) & "|" & "fluids\" & MixtureFeature.comp(1) & "|"
         ElseIf MixtureFeature.nc = 3 Then
-            sname = "fluids\" & MixtureFeature.comp(0) & "|" & "fluids\" & MixtureFeature.comp(1) & "|" & MixtureFeature.comp(2) & "|"
+            sname = "fluids\" & MixtureFeature.comp(0) & "|" & "fluids\" & MixtureFeature.comp(1) & "|" & "fluids\" & MixtureFeature.comp(2) & "|"
         ElseIf MixtureFeature.nc = 4 Then
-            sname = "fluids\" & MixtureFeature.comp(0) & "|" & "fluids\" & MixtureFeature.comp(1) & "|" & MixtureFeature.comp(2) & "|" & MixtureFeature.comp(3) & "|"
+            sname = "fluids\" & MixtureFeature.comp(0) & "|" & "fluids\" & MixtureFeature.comp(1) & "|" & "fluids\" & MixtureFeature.comp(2) & "|" & "fluids\" & MixtureFeature.comp(3) & "|"
         ElseIf MixtureFeature.nc = 5 Then
-            sname = "fluids\" & MixtureFeature.comp(0) & "|" & "fluids\" & MixtureFeature.comp(1) & "|" & MixtureFeature.comp(2) & "|" & MixtureFeature.comp(3) & "|" & MixtureFeature.comp(4) & "|"
+            sname = "fluids\" & MixtureFeature.comp(0) & "|" & "fluids\" & MixtureFeature.comp(1) & "|" & "fluids\" & MixtureFeature.comp(2) & "|" & "fluids\" & MixtureFeature.comp(3) & "|" & "fluids\" & MixtureFeature.comp(4) & "|"
         End If
 
         ' The relative "fluids\" paths resolve against this folder. The change applies to the

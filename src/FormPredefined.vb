@@ -283,11 +283,11 @@ Public Class FormPredefined
             Case 2
                 InputSetUPString = "fluids\" + FluidFeatureLocal.comp(0) + "|fluids\" + FluidFeatureLocal.comp(1) + "|"
             Case 3
-                InputSetUPString = "fluids\" + FluidFeatureLocal.comp(0) + "|fluids\" + FluidFeatureLocal.comp(1) + "|" + FluidFeatureLocal.comp(2) + "|"
+                InputSetUPString = "fluids\" + FluidFeatureLocal.comp(0) + "|fluids\" + FluidFeatureLocal.comp(1) + "|fluids\" + FluidFeatureLocal.comp(2) + "|"
             Case 4
-                InputSetUPString = "fluids\" + FluidFeatureLocal.comp(0) + "|fluids\" + FluidFeatureLocal.comp(1) + "|" + FluidFeatureLocal.comp(2) + "|" + FluidFeatureLocal.comp(3) + "|"
+                InputSetUPString = "fluids\" + FluidFeatureLocal.comp(0) + "|fluids\" + FluidFeatureLocal.comp(1) + "|fluids\" + FluidFeatureLocal.comp(2) + "|fluids\" + FluidFeatureLocal.comp(3) + "|"
             Case 5
-                InputSetUPString = "fluids\" + FluidFeatureLocal.comp(0) + "|fluids\" + FluidFeatureLocal.comp(1) + "|" + FluidFeatureLocal.comp(2) + "|" + FluidFeatureLocal.comp(3) + "|" + FluidFeatureLocal.comp(4) + "|"
+                InputSetUPString = "fluids\" + FluidFeatureLocal.comp(0) + "|fluids\" + FluidFeatureLocal.comp(1) + "|fluids\" + FluidFeatureLocal.comp(2) + "|fluids\" + FluidFeatureLocal.comp(3) + "|fluids\" + FluidFeatureLocal.comp(4) + "|"
         End Select
 
         ' ConstrainedCopy throws if the component string is longer than the 10000-character
